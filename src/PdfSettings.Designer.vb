@@ -36,8 +36,8 @@ Partial Class PdfSettings
         Me.Domainforzoomin = New System.Windows.Forms.DomainUpDown
         Me.Lbloutput = New System.Windows.Forms.Label
         Me.groupBoxPreference = New CodeVendor.Controls.Grouper
-        Me.btnOK = New CalnoLio.GlassButton
-        Me.btnCancel = New CalnoLio.GlassButton
+        Me.btnOK = New CodeVendor.Controls.GlassButton
+        Me.btnCancel = New CodeVendor.Controls.GlassButton
         Me.groupboxgeneral.SuspendLayout()
         CType(Me.endpage, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.startpage, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -562,8 +562,8 @@ Partial Class PdfSettings
     Friend WithEvents lblPageRange As System.Windows.Forms.Label
     Friend WithEvents Lblfrom As System.Windows.Forms.Label
     Friend WithEvents Lblto As System.Windows.Forms.Label
-    Friend WithEvents btnCancel As CalnoLio.GlassButton
-    Friend WithEvents btnOK As CalnoLio.GlassButton
+    Friend WithEvents btnCancel As CodeVendor.Controls.GlassButton
+    Friend WithEvents btnOK As CodeVendor.Controls.GlassButton
     Friend WithEvents lblspacebtweencharector As System.Windows.Forms.Label
     Friend WithEvents Domainspacebetweencharacters As System.Windows.Forms.DomainUpDown
     Friend WithEvents Lbloutput As System.Windows.Forms.Label

@@ -61,8 +61,8 @@ Partial Class UserSettings
         Me.CheckBox3 = New System.Windows.Forms.CheckBox
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
         Me.CheckBox4 = New System.Windows.Forms.CheckBox
-        Me.btnApply = New CalnoLio.GlassButton
-        Me.GlassButton1 = New CalnoLio.GlassButton
+        Me.btnApply = New CodeVendor.Controls.GlassButton
+        Me.GlassButton1 = New CodeVendor.Controls.GlassButton
         Me.groupboxAVpreference.SuspendLayout()
         Me.TabControlEXUserSettings.SuspendLayout()
         Me.TabPageEXGeneral.SuspendLayout()
@@ -509,7 +509,7 @@ Partial Class UserSettings
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents btnApply As CalnoLio.GlassButton
+    Friend WithEvents btnApply As CodeVendor.Controls.GlassButton
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents lblchangeinLanguageandskinswillbemadeonlyafterapplicationrestart As System.Windows.Forms.Label
     Friend WithEvents TabControlEXUserSettings As Dotnetrix.Controls.TabControlEX
@@ -525,7 +525,7 @@ Partial Class UserSettings
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
-    Friend WithEvents GlassButton1 As CalnoLio.GlassButton
+    Friend WithEvents GlassButton1 As CodeVendor.Controls.GlassButton
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
