@@ -38,6 +38,13 @@ Partial Public Class Activation
 #Region " Class variables "
 
 #End Region
+    ''' <summary>
+    ''' The key check of SecurityManager, for this machine's serials.
+    ''' </summary>
+    Public Function checkKey(ByVal key As String) As Boolean
+        Return sm.CheckKey(key)
+    End Function
+
 #Region " Activation form load and setting Theme "
 
     Private Sub ActivationForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -37,6 +37,7 @@ Module StringExtensions
     ''' Mid is 1-based and returns an empty string past the end, which ends the loop. "abcdefg" in
     ''' chunks of 3 gives "abc", "def", "g", and empty input gives an empty array.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function Chunk(ByVal str As String, ByVal chunkSize As Integer) As String()
         Dim n As New List(Of String)()
         Dim i As Integer = 1
@@ -91,6 +92,7 @@ Module StringExtensions
     ''' Keeps one character after the index, so only a one-character separator gives a correct right
     ''' part. "01:02:03.45" split on ":" gives "01" and "02:03.45".
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function splitSeperatedByString(ByVal stringIn, ByVal seperator)
         Try
             Dim i As Integer = stringIn.ToString.IndexOf(seperator)
