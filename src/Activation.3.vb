@@ -143,7 +143,7 @@ Partial Public Class Activation
         End Try
     End Sub
     Public Sub BuynowButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuyNow.Click
-        Process.Start(buynowSitelink)
+        Process.Start("xdg-open", buynowSitelink)
     End Sub
 
     Public Sub authorizationTxt1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtbox1Authorization.TextChanged

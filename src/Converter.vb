@@ -121,7 +121,7 @@ Public Class Converter
         ' loads in an embedded browser inside the window. In both cases Activation is shown
         ' afterwards with its trial, buy and quit buttons hidden.
         If Not My.Settings.OpenBrowser Then
-            System.Diagnostics.Process.Start(buynowSitelink)
+            System.Diagnostics.Process.Start("xdg-open", buynowSitelink)
         Else
             Call loadBuyNowBrowser()
         End If

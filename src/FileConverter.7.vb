@@ -216,9 +216,9 @@ Partial Public Class FileConverter
     Public Function openConvertedFile(ByVal fileToOpen)
         Try
             If System.IO.File.Exists(fileToOpen.ToString) Then
-                ' Process.Start on a file path opens it with the program registered for its
+                ' The desktop handler opens the file with the program registered for its
                 ' extension.
-                System.Diagnostics.Process.Start(fileToOpen)
+                System.Diagnostics.Process.Start("xdg-open", """" & fileToOpen & """")
                 ' Office names take priority in tracking; ConvertFrom and totypefile are used only
                 ' when both office names are empty.
                 If fromofficefile = "" And toofficefile = "" Then
@@ -392,8 +392,8 @@ Partial Public Class FileConverter
         Dim arguments As Object() = DirectCast(e.Argument, Object())
 
         Dim argumentsforProcess As String = arguments(0)
-        ' The path is wrapped in quotes so that folders with spaces still resolve.
-        Dim formsPathtoApp As String = """" + arguments(1) + """"
+        ' The path is taken as it is: the process start quotes a FileName with spaces itself.
+        Dim formsPathtoApp As String = arguments(1)
         Try
             With odfConverterProcess.StartInfo
                 .Arguments = argumentsforProcess

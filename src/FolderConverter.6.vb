@@ -144,7 +144,7 @@ Partial Public Class FolderConverter
         Dim args As Object() = CType(e.Argument, Object())
 
         Dim name_And_location_Of_Filetoconvert As String = args(0)
-        Dim path_To_SoffPy As String = """" + args(1) + """"
+        Dim path_To_SoffPy As String = args(1)
         ' Starting Conversion. Taken out of the function so we can 
         ' wrap it inside a thread.
 
