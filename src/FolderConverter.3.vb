@@ -107,7 +107,7 @@ Partial Public Class FolderConverter
                             outputFileName = textboxDestinationFolder.Text + "\" + Path.GetFileNameWithoutExtension(sourceFile)
                             Directory.CreateDirectory(outputFileName)
                             outputFileName = outputFileName + "\" + Path.GetFileNameWithoutExtension(outputFileName)
-                            arguments = " -r" + " -q" + " -m " + " -i " + sourceFile + " -o " + outputFileName
+                            arguments = " -r" + " -q" + " -m " + " -i """ + sourceFile + """ -o """ + outputFileName + """"
                             pdfSetttingsParam = frmPdfSettings.pdfConversionParameters
                             ' The PDF settings are placed in front of the fixed switches.
                             ' frmPdfSettings must be set before this branch runs, otherwise the
@@ -275,7 +275,7 @@ Partial Public Class FolderConverter
                         avsettingsWindow.cancelConversion = False
                         Exit Sub
                     End If
-                    conversionParams = avsettingsWindow.avconversionParametersFrmListBox
+                    conversionParams = avsettingsWindow.avconversionParameters
                     ' The settings string has the form "parameters,extension", split at the first
                     ' comma, e.g. "-ab 128k,mp3" gives parameters "-ab 128k" and extension "mp3".
                     ' The parameters themselves must not contain a comma.

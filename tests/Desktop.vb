@@ -1,0 +1,66 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's windows inside a test: answers the program's own message box (OK or Yes unless
+''' a No is queued) and records each message it showed, runs a check when a window is shown, and
+''' pumps the message loop until a condition holds.
+''' </summary>
+Public Module Desktop
+    Public Messages As New List(Of String)
+    Public Answers As New Queue(Of Boolean)
+    ''' <summary>Run once on the UI thread when a window of the key's type is shown.</summary>
+    Public OnShown As New Dictionary(Of Type, Action(Of Form))
+    Private WithEvents answerTimer As System.Windows.Forms.Timer
+    Private earlier As New List(Of Form)
+
+    ''' <summary>
+    ''' Lays what the installer lays (registry Language and install date), gives the program a first
+    ''' run's settings, hides the windows of earlier tests, clears the recorded messages and answers,
+    ''' and starts answering on this thread.
+    ''' </summary>
+    Public Sub Reset()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Hide()
+            earlier.Add(f)
+        Next
+        My.Computer.Registry.SetValue(regLocation, "Language", "en")
+        My.Computer.Registry.SetValue(regLocation, "Value", Now.ToString())
+        CalnoLio.My.Settings.Reset()
+        Messages.Clear()
+        Answers.Clear()
+        OnShown.Clear()
+        If answerTimer Is Nothing Then
+            answerTimer = New System.Windows.Forms.Timer With {.Interval = 100}
+            answerTimer.Start()
+        End If
+    End Sub
+
+    Private Sub answerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Visible AndAlso OnShown.ContainsKey(f.GetType()) AndAlso Not earlier.Contains(f) Then
+                Dim act = OnShown(f.GetType())
+                OnShown.Remove(f.GetType())
+                act(f)
+            End If
+            Dim box = TryCast(f, dlgMsgBox)
+            If box IsNot Nothing AndAlso box.Visible AndAlso box.Modal Then
+                Messages.Add(box.lblMessage.Text)
+                If Answers.Count > 0 AndAlso Not Answers.Dequeue() Then
+                    box.btnNo.PerformClick()
+                Else
+                    box.btnOK.PerformClick()
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Pumps the message loop until done() is True or the seconds run out; returns done().</summary>
+    Public Function PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 120) As Boolean
+        Dim limit = DateTime.Now.AddSeconds(seconds)
+        While Not done() AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return done()
+    End Function
+End Module
