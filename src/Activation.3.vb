@@ -128,7 +128,9 @@ Partial Public Class Activation
         ' Storing today's date here means the next rollback check compares against this run.
         My.Settings.dteLast = Now.Date
         My.Settings.Save()
-        Me.Dispose()
+        ' Hidden rather than disposed: Mono raises FormClosing, and so the quit question, when a
+        ' shown form is disposed.
+        Me.Hide()
         converterFrm.Activate()
         Try
             dteLastStart = Now.Date
