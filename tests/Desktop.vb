@@ -54,6 +54,15 @@ Public Module Desktop
         Next
     End Sub
 
+    ''' <summary>
+    ''' Closes a Converter window without its quit question, whose OK would end the test process.
+    ''' </summary>
+    Public Sub CloseWithoutQuitting(ByVal f As Converter)
+        Dim asks = GetType(Converter).GetMethod("ConverterForm_FormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        RemoveHandler f.FormClosing, CType([Delegate].CreateDelegate(GetType(FormClosingEventHandler), f, asks), FormClosingEventHandler)
+        f.BeginInvoke(New Action(AddressOf f.Close))
+    End Sub
+
     ''' <summary>Pumps the message loop until done() is True or the seconds run out; returns done().</summary>
     Public Function PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 120) As Boolean
         Dim limit = DateTime.Now.AddSeconds(seconds)

@@ -29,6 +29,24 @@ Public Class StartAndActivationTests
     End Sub
 
     <Fact>
+    Public Sub StartTrialOpensTheConverterAndTheNextStartOffersRunTrial()
+        Desktop.Reset()
+        Dim title As String = Nothing
+        Desktop.OnShown(GetType(Converter)) = Sub(f)
+                                                title = f.Text
+                                                Desktop.CloseWithoutQuitting(f)
+                                            End Sub
+        Desktop.OnShown(GetType(Activation)) = Sub(f) f.BeginInvoke(New Action(AddressOf DirectCast(f, Activation).btnStartTrial.PerformClick))
+        StartModule.Main(New String() {})
+        Assert.EndsWith(" - 14 " & CalnoLio.My.Resources.daysleft, title)
+        Assert.Equal(Now.Date, CalnoLio.My.Settings.dteStart)
+        Assert.True(RunStart(Sub(a)
+                                 Assert.True(a.btnRunTrial.Visible And a.btnRunTrial.Enabled)
+                                 Assert.False(a.btnStartTrial.Visible)
+                             End Sub))
+    End Sub
+
+    <Fact>
     Public Sub ExpiredTrialShowsOnlyTheBuyScreen()
         Desktop.Reset()
         CalnoLio.My.Settings.OnTrial = True
