@@ -60,6 +60,22 @@ Public Class StartAndActivationTests
     End Sub
 
     <Fact>
+    Public Sub BuyNowOpensTheBuyLinkAndActivationWithoutItsTrialButtons()
+        Desktop.Reset()
+        Dim record As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("CALNOLIO_RECORD", record)
+        Dim c As New Converter
+        c.Show()
+        c.btnBuynow.PerformClick()
+        Assert.True(Desktop.PumpUntil(Function() File.ReadAllText(record).Contains(buynowSitelink), 20))
+        Dim shown As Activation = CalnoLio.My.MyProject.Forms.Activation
+        Assert.True(shown.Visible)
+        Assert.False(shown.btnStartTrial.Visible Or shown.btnRunTrial.Visible)
+        shown.Hide()
+        c.Hide()
+    End Sub
+
+    <Fact>
     Public Sub SerialMapsEachMacDigitThroughItsRow()
         Dim mapMac = GetType(SecurityManager).GetMethod("mapMac", BindingFlags.NonPublic Or BindingFlags.Instance)
         Assert.Equal("CTQCHVA9UT0U", mapMac.Invoke(New SecurityManager(), New Object() {"02:FC:00:00:00:01"}))
