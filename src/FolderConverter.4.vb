@@ -34,6 +34,11 @@ Partial Public Class FolderConverter
 
 
     Private Sub Folderconversion_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time the converter puts the page back into its panel; as on
+        ' Windows it runs once, so the chosen folders and type survive a page switch.
+        Static loaded As Boolean
+        If loaded Then Exit Sub
+        loaded = True
         SetTheme()
 
         GroupBoxFolder.GroupTitle = My.Resources.strFolderconversion
