@@ -21,9 +21,10 @@ Module Errortrackingsystem
     Public totypefile As String
     Public ConvertFrom As String
     Public Contenttopost As String
-    Dim cn As OleDbConnection
-    Dim cmd As OleDbCommand
-    Dim dr As OleDbDataReader
+    ' The posting threads delete rows while the UI thread reads and updates, so each thread keeps its own.
+    <ThreadStatic> Dim cn As OleDbConnection
+    <ThreadStatic> Dim cmd As OleDbCommand
+    <ThreadStatic> Dim dr As OleDbDataReader
     Dim filename As String = "table_Errorlist"
     Dim sm As New SecurityManager
     ''' <summary>
@@ -210,14 +211,15 @@ Module Errortrackingsystem
         Dim thread As New System.Threading.Thread(AddressOf SendData)
         ' The background thread gets the application's UI culture instead of the default.
         thread.CurrentUICulture = My.Application.UICulture
-        thread.Start()
+        ' The link and the row's index go with the thread, so a later post cannot change them.
+        thread.Start(New String() {siteLink, indx})
     End Sub
 
-    Public Sub SendData()
+    Public Sub SendData(ByVal linkandindex As Object)
         Dim getreceivedstring As String = ""
         Try
             ' Create the request.
-            Dim request__1 As WebRequest = WebRequest.Create(siteLink)
+            Dim request__1 As WebRequest = WebRequest.Create(linkandindex(0))
 
             ' Set the Method to POST.
             request__1.Method = "POST"
@@ -246,7 +248,7 @@ Module Errortrackingsystem
             ' in indx. Any other reply, or an exception, leaves the row to be sent again at the
             ' next report.
             If InStr(1, getreceivedstring, "~") > 0 Then
-                deletingtherecords(filename, indx)
+                deletingtherecords(filename, linkandindex(1))
             End If
         Catch exception As Exception
         End Try

@@ -9,6 +9,11 @@ Partial Public Class FileConverter
     Inherits System.Windows.Forms.Form
 
     Private Sub FileConversion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time the converter puts the page back into its panel; as on
+        ' Windows it runs once, so the chosen file and output path survive a page switch.
+        Static loaded As Boolean
+        If loaded Then Exit Sub
+        loaded = True
         Try
             SetTheme()
             Me.GroupBoxfile.GroupTitle = My.Resources.strFileconversion
