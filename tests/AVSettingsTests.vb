@@ -1,13 +1,6 @@
 ''' <summary>Job 9: the AV settings dialog and the Audio/Video tab set the ffmpeg options of both pages.</summary>
 Public Class AVSettingsTests
 
-    Private Function Run(ByVal exe As String, ByVal args As String) As String
-        Dim p = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out.Trim()
-    End Function
-
     ''' <summary>A new folder holding a one-second tone.wav.</summary>
     Private Function NewWav() As String
         Dim dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName

@@ -63,6 +63,14 @@ Public Module Desktop
         f.BeginInvoke(New Action(AddressOf f.Close))
     End Sub
 
+    ''' <summary>Runs a program to its end and returns its standard output.</summary>
+    Public Function Run(ByVal exe As String, ByVal args As String) As String
+        Using pr = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Run = pr.StandardOutput.ReadToEnd().Trim()
+            pr.WaitForExit()
+        End Using
+    End Function
+
     ''' <summary>Pumps the message loop until done() is True or the seconds run out; returns done().</summary>
     Public Function PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 120) As Boolean
         Dim limit = DateTime.Now.AddSeconds(seconds)

@@ -5,16 +5,13 @@ Public Class ErrorTrackingTests
     Private ReadOnly database As String = dramelorerrortracking
     Private ReadOnly server As StandInServer
 
-    ''' <summary>Under the runner App_Path is the runner's folder, so ffmpeg is taken from beside CalnoLio.exe.</summary>
     Public Sub New()
         Directory.CreateDirectory(dir)
-        Dim app = Path.GetDirectoryName(GetType(FileConverter).Assembly.Location)
-        StringExtensions.ffmpegPath = app & "\Lib\FFmpeg\ffmpeg.exe"
-        Dim setup As New Diagnostics.ProcessStartInfo("mono", Path.Combine(app, "Setup.exe")) With {.UseShellExecute = False}
+        Dim setup As New Diagnostics.ProcessStartInfo("mono", App_Path() & "Setup.exe") With {.UseShellExecute = False}
         setup.EnvironmentVariables("HOME") = dir
         Diagnostics.Process.Start(setup).WaitForExit()
         dramelorerrortracking = database.Replace(FileIO.SpecialDirectories.MyDocuments, dir)
-        Diagnostics.Process.Start("ffmpeg", "-v error -f lavfi -i sine=duration=1 -y " & Path.Combine(dir, "tone.wav")).WaitForExit()
+        Desktop.Run("ffmpeg", "-v error -f lavfi -i sine=duration=1 -y " & Path.Combine(dir, "tone.wav"))
         server = New StandInServer
     End Sub
 

@@ -28,13 +28,6 @@ Public Class FilePageTests
         Assert.True(Desktop.PumpUntil(Function() p.flowpanelFileConversions.Enabled))
     End Sub
 
-    Private Function Run(ByVal exe As String, ByVal args As String) As String
-        Using pr = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Run = pr.StandardOutput.ReadToEnd()
-            pr.WaitForExit()
-        End Using
-    End Function
-
     Private Function Seconds(ByVal name As String) As Double
         Return Double.Parse(Run("ffprobe", "-v error -show_entries format=duration -of csv=p=0 " & Path.Combine(dir, name)), Globalization.CultureInfo.InvariantCulture)
     End Function
