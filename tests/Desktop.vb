@@ -25,7 +25,11 @@ Public Module Desktop
         Next
         My.Computer.Registry.SetValue(regLocation, "Language", "en")
         My.Computer.Registry.SetValue(regLocation, "Value", Now.ToString())
-        CalnoLio.My.Settings.Reset()
+        ' Mono's Settings.Reset does not bring every value back, so each one is set to its default.
+        For Each setting As Configuration.SettingsProperty In CalnoLio.My.Settings.Properties
+            CalnoLio.My.Settings(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(setting.DefaultValue)
+        Next
+        CalnoLio.My.Settings.Save()
         Messages.Clear()
         Answers.Clear()
         OnShown.Clear()
