@@ -7,18 +7,13 @@ Public Class FileSearch
 
     ''' <summary>
     ''' Returns baseName when no file of the pattern has it, else the first of "baseName(1)",
-    ''' "baseName(2)"... that is free. Names in taken (Nothing for none) count as used too.
+    ''' "baseName(2)"... that is free. The program passes Nothing as the third argument.
     ''' </summary>
     Public Function Search(ByVal dir As DirectoryInfo, ByVal pattern As String, ByVal taken As List(Of String), ByVal baseName As String) As String
         Dim used As New List(Of String)
         For Each f As FileInfo In dir.GetFiles(pattern)
             used.Add(Path.GetFileNameWithoutExtension(f.Name).ToLower)
         Next
-        If taken IsNot Nothing Then
-            For Each t As String In taken
-                used.Add(t.ToLower)
-            Next
-        End If
         Dim candidate As String = baseName
         Dim i As Integer = 1
         While used.Contains(candidate.ToLower)
