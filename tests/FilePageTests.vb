@@ -56,7 +56,7 @@ Public Class FilePageTests
             b.Save(Path.Combine(dir, "pic.png"), Imaging.ImageFormat.Png)
         End Using
         Dim p = Open("pic.png")
-        For Each t In "Jpg Bmp Hdr Pcx Psd Tga Tiff Bw Dds Pbm Pgm Sgi Rgb Rgba".Split(" "c)
+        For Each t In "Jpg Bmp Hdr Pcx Psd Tga Tiff Bw Dds Pbm Pgm Pnm Sgi Rgb Rgba Exr Jp2".Split(" "c)
             Convert(p, t)
             Assert.Equal(New Size(7, 5), DevIL.DevIL.LoadBitmap(Path.Combine(dir, "pic." & t.ToLower)).Size)
         Next
