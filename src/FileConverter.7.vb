@@ -217,8 +217,9 @@ Partial Public Class FileConverter
         Try
             If System.IO.File.Exists(fileToOpen.ToString) Then
                 ' The desktop handler opens the file with the program registered for its
-                ' extension.
-                System.Diagnostics.Process.Start("xdg-open", """" & fileToOpen & """")
+                ' extension. It is another program, so it gets the file's full path, in which
+                ' Mono has mapped the "\" of the program's paths.
+                System.Diagnostics.Process.Start("xdg-open", """" & Path.GetFullPath(fileToOpen) & """")
                 ' Office names take priority in tracking; ConvertFrom and totypefile are used only
                 ' when both office names are empty.
                 If fromofficefile = "" And toofficefile = "" Then

@@ -77,13 +77,17 @@ Public Class FilePageTests
     End Sub
 
     <Fact>
-    Public Sub DocumentConvertsOdtToDocx()
+    Public Sub DocumentConvertsOdtToDocxWhichIsOpened()
         Desktop.Reset()
+        Dim record = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("CALNOLIO_RECORD", record)
         File.WriteAllText(Path.Combine(dir, "memo.txt"), "memo")
         Run("soffice", "-env:UserInstallation=file://" & dir & "/lo --headless --convert-to odt --outdir " & dir & " " & Path.Combine(dir, "memo.txt"))
         Convert(Open("memo.odt"), "Docx")
         Assert.Contains("word/document.xml", File.ReadAllText(Path.Combine(dir, "memo.docx")))
         Assert.Empty(Desktop.Messages)
+        ' The opener is another program: it gets the file's real path.
+        Assert.Equal("xdg-open " & Path.Combine(dir, "memo.docx"), File.ReadAllText(record).Trim())
     End Sub
 
     <Fact>
