@@ -486,6 +486,8 @@ Partial Public Class FileConverter
                 .RedirectStandardError = True
             End With
             ffmpeg_process.Start () ' start the process
+            ' The priority chosen on the settings page: 0 BelowNormal, 1 Normal, 2 AboveNormal, 3 High.
+            ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
             Dim file2 As StreamReader = ffmpeg_process.StandardError
             Dim line As String
 
@@ -497,6 +499,8 @@ Partial Public Class FileConverter
                 BackGroundWorkerFFmpeg.ReportProgress (0, line)
                 Thread.Sleep (500)
             End While
+            ' Cancel asks the worker to stop before it kills ffmpeg, so the run ends as cancelled.
+            If BackGroundWorkerFFmpeg.CancellationPending Then e.Cancel = True
 
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.Couldnotconvert & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -347,8 +347,8 @@ Partial Public Class FileConverter
             'Checks if background tasks are free
             If BackgroundWorkerDocumentConversion.IsBusy = True Then
                 'triggers to cancel the execution
-                odfConverterProcess.Kill()
                 BackgroundWorkerDocumentConversion.CancelAsync()
+                odfConverterProcess.Kill()
                 BackgroundWorkerDocumentConversion.Dispose()
             End If
             'Checks if background tasks are free
@@ -405,6 +405,7 @@ Partial Public Class FileConverter
             odfConverterProcess.Start()
             ' This blocks the worker thread until the tool exits or is killed by btnCancel_Click.
             odfConverterProcess.WaitForExit()
+            If BackgroundWorkerDocumentConversion.CancellationPending Then e.Cancel = True
         Catch ee As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert + ee.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             errortracking(ConvertFrom, totypefile, ee.ToString, "")
@@ -469,6 +470,7 @@ Partial Public Class FileConverter
             End With
             pdftohtmlProcess.Start()
             pdftohtmlProcess.WaitForExit()
+            If BackgroundWorkerPdftoHtml.CancellationPending Then e.Cancel = True
         Catch ee As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert + ee.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             errortracking(ConvertFrom, totypefile, ee.ToString, "")

@@ -124,6 +124,7 @@ Partial Public Class FileConverter
             ' Blocks this worker thread until the tool exits, so tmpDocFile is set only
             ' afterwards.
             pdftodocProcess.WaitForExit()
+            If BackgroundWorkerforpdftodoc.CancellationPending Then e.Cancel = True
 
             ' Derived from the source path, not from the tool's output: "C:\in\a.pdf" gives
             ' "C:\in\a.doc".
@@ -149,6 +150,7 @@ Partial Public Class FileConverter
             End With
             flvtool2process.Start()
             flvtool2process.WaitForExit()
+            If BackgroundWorkerforflvtool.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert & ex.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 

@@ -376,6 +376,8 @@ Partial Public Class FolderConverter
                 .RedirectStandardError = True
             End With
             ffmpeg_process.Start()
+            ' The priority chosen on the settings page: 0 BelowNormal, 1 Normal, 2 AboveNormal, 3 High.
+            ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
             'Read ffmpeg output (maximum bitrate)
             fileinfo = ffmpeg_process.StandardError
             Dim value_file As String
@@ -386,6 +388,8 @@ Partial Public Class FolderConverter
                 BackgroundWorker1.ReportProgress(0, value_file)
                 Thread.Sleep(500)
             End While
+            ' Cancel asks the worker to stop before it kills ffmpeg, so the file ends as cancelled.
+            If BackgroundWorker1.CancellationPending Then e.Cancel = True
             'Update progress bar 
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(ex.ToString, My.Resources.Warning, MessageBoxButtons.OK, MessageBoxIcon.Warning)

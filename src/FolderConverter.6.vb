@@ -70,8 +70,9 @@ Partial Public Class FolderConverter
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Try
-            ' The bar jumps to 80 when cancelling starts, whatever value it held before.
-            updateProgressStatus(80, My.Resources.Resources.Cancellingprocess)
+            ' The bar jumps to 80 when cancelling starts, or to its end when an audio or video
+            ' file's length in seconds made its Maximum smaller.
+            updateProgressStatus(Math.Min(80, progressbarConversionStatus.Maximum), My.Resources.Resources.Cancellingprocess)
             btnCancel.Hide()
             If Me.BackgroundWorker1.IsBusy = True Then
 
@@ -93,8 +94,8 @@ Partial Public Class FolderConverter
 
             If Me.BackgroundWorkerDocumentConversion.IsBusy = True Then
 
-                odfConverterProcess.Kill()
                 BackgroundWorkerDocumentConversion.CancelAsync()
+                odfConverterProcess.Kill()
                 backgroundworkerdocumentconversion.Dispose()
 
             End If
@@ -161,6 +162,7 @@ Partial Public Class FolderConverter
             ' This blocks the worker thread until the converter exits. A Kill from the cancel
             ' handler also ends this wait.
             odfConverterProcess.WaitForExit()
+            If BackgroundWorkerDocumentConversion.CancellationPending Then e.Cancel = True
 
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.Couldnotconvert & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -204,6 +206,7 @@ Partial Public Class FolderConverter
             pdftohtmlProcess.Start()
             ' This returns when pdftohtml exits, including when the cancel handler kills it.
             pdftohtmlProcess.WaitForExit()
+            If BackgroundWorkerPdftoHtml.CancellationPending Then e.Cancel = True
 
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.Couldnotconvert & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -75,6 +75,12 @@ Public Module Desktop
         End Using
     End Function
 
+    ''' <summary>The nice value of a running process: field 19 of /proc/PID/stat.</summary>
+    Public Function Nice(ByVal pid As Integer) As Integer
+        Dim stat = File.ReadAllText("/proc/" & pid & "/stat")
+        Return CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(16))
+    End Function
+
     ''' <summary>Pumps the message loop until done() is True or the seconds run out; returns done().</summary>
     Public Function PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 120) As Boolean
         Dim limit = DateTime.Now.AddSeconds(seconds)

@@ -143,23 +143,54 @@ Public Class FilePageTests
         Assert.Empty(Desktop.Messages)
     End Sub
 
+    ''' <summary>
+    ''' Cancel ends an audio, a document and a PDF to DOC conversion as cancelled and opens nothing;
+    ''' ffmpeg runs at the priority chosen on the settings page (High).
+    ''' </summary>
     <Fact>
     Public Sub CancelStopsALongConversionWhileTheBarMoves()
         Desktop.Reset()
+        CalnoLio.My.Settings.Threads = 3
+        CalnoLio.My.Settings.askPdfConversion = False
+        Dim record = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("CALNOLIO_RECORD", record)
         Run("ffmpeg", "-v error -f lavfi -i sine=d=7200:r=8000 -b:a 8k " & Path.Combine(dir, "long.mp3"))
         Dim p = Open("long.mp3")
-        Dim bar = p.progressbarConversionStatus, moved = 0
+        Dim bar = p.progressbarConversionStatus, moved = 0, nice = 0
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                If bar.Maximum > 7000 AndAlso bar.Value > 30 Then
                                    t.Stop()
                                    moved = bar.Value
+                                   nice = Desktop.Nice(p.ffmpeg_process.Id)
                                    p.btnCancel.PerformClick()
                                End If
                            End Sub
         t.Start()
         Convert(p, "Ogg")
         Assert.InRange(Seconds("long.ogg"), moved, 7000)
+        Assert.True(nice < 0)
+        ' A document and a PDF to DOC conversion, cancelled once their tool has started.
+        File.WriteAllText(Path.Combine(dir, "memo.odt"), "memo")
+        MakePdf("book.pdf", "one")
+        For Each job In {"memo.odt Docx", "book.pdf Doc"}
+            Dim q = Open(job.Split(" "c)(0))
+            Dim tool = If(job.StartsWith("memo"), q.odfConverterProcess, q.pdftodocProcess)
+            Dim c As New Timer With {.Interval = 100}
+            AddHandler c.Tick, Sub()
+                                   Try
+                                       If tool.HasExited Then Return
+                                   Catch ex As InvalidOperationException
+                                       Return ' not started yet
+                                   End Try
+                                   c.Stop()
+                                   q.btnCancel.PerformClick()
+                               End Sub
+            c.Start()
+            Convert(q, job.Split(" "c)(1))
+        Next
+        Assert.Equal(Enumerable.Repeat(CalnoLio.My.Resources.Conversionprocesscancelled, 3), Desktop.Messages)
+        Assert.Equal("", File.ReadAllText(record))
     End Sub
 
     <Fact>

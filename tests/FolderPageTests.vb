@@ -51,8 +51,13 @@ Public Class FolderPageTests
         Assert.True(File.Exists(Path.Combine(src, "c.bmp")))
     End Sub
 
+    ''' <summary>
+    ''' Cancel stops a batch of images after the current file; in a batch of clips shorter than 80
+    ''' seconds it kills the running ffmpeg, which runs at the priority chosen on the settings page
+    ''' (Below Normal), and the clip ends as cancelled.
+    ''' </summary>
     <Fact>
-    Public Sub CancelStopsTheBatchAfterTheCurrentFile()
+    Public Sub CancelStopsTheBatchAfterTheCurrentFileAndKillsARunningClip()
         Desktop.Reset()
         Dim src = NewFolder("a.png", "b.png", "c.png")
         Dim f = OpenPage(src)
@@ -60,6 +65,27 @@ Public Class FolderPageTests
         f.btnJpg.PerformClick()
         Assert.Single(Directory.GetFiles(src, "*.jpg"))
         Assert.Empty(Desktop.Messages)
+        CalnoLio.My.Settings.Threads = 0
+        Dim clips = Directory.CreateDirectory(NewFolder()).FullName
+        Run("ffmpeg", "-v error -f lavfi -i testsrc=d=60:s=1280x720 -f lavfi -i sine=d=60 -c:v mpeg4 -q:v 31 " & Path.Combine(clips, "a.avi"))
+        File.Copy(Path.Combine(clips, "a.avi"), Path.Combine(clips, "b.avi"))
+        Dim g = OpenPage(clips)
+        Dim bar = g.progressbarConversionStatus, nice = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               If bar.Maximum < 80 Then
+                                   t.Stop()
+                                   nice = Desktop.Nice(g.ffmpeg_process.Id)
+                                   g.btnCancel.PerformClick()
+                               End If
+                           End Sub
+        t.Start()
+        g.btnMp4.PerformClick()
+        Assert.True(g.ffmpeg_process.WaitForExit(10000))
+        Assert.NotEqual(0, g.ffmpeg_process.ExitCode)
+        Assert.Single(Directory.GetFiles(clips, "*.mp4"))
+        Assert.Equal({CalnoLio.My.Resources.Conversionprocesscancelled}, Desktop.Messages)
+        Assert.True(nice > 0)
     End Sub
 
     ''' <summary>Under Mono the page's Load ran again at each page switch and reset the folders.</summary>
