@@ -487,7 +487,11 @@ Partial Public Class FileConverter
             End With
             ffmpeg_process.Start () ' start the process
             ' The priority chosen on the settings page: 0 BelowNormal, 1 Normal, 2 AboveNormal, 3 High.
-            ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
+            ' Linux lets only root raise a priority: when the system refuses it, ffmpeg runs on at the one it has.
+            Try
+                ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
             Dim file2 As StreamReader = ffmpeg_process.StandardError
             Dim line As String
 

@@ -377,7 +377,11 @@ Partial Public Class FolderConverter
             End With
             ffmpeg_process.Start()
             ' The priority chosen on the settings page: 0 BelowNormal, 1 Normal, 2 AboveNormal, 3 High.
-            ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
+            ' Linux lets only root raise a priority: when the system refuses it, ffmpeg runs on at the one it has.
+            Try
+                ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
             'Read ffmpeg output (maximum bitrate)
             fileinfo = ffmpeg_process.StandardError
             Dim value_file As String
