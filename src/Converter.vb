@@ -18,6 +18,7 @@ Public Class Converter
     Dim frmFolder As New FolderConverter
     Dim frmFeedback As New Feedback
     Dim frmAbout As New AboutBox
+    Dim usrsettingsForm As UserSettings
 
     Private Sub formConverter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetTheme()
@@ -224,7 +225,9 @@ Public Class Converter
 
     Private Sub btnUsrsettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUserSettings.Click
         btnHighlight(btnUserSettings)
-        Dim usrsettingsForm As New UserSettings
+        ' Each click makes a new settings page, so the one an earlier click made is released.
+        If usrsettingsForm IsNot Nothing Then usrsettingsForm.Dispose()
+        usrsettingsForm = New UserSettings
         usrsettingsForm.TopLevel = False
         usrsettingsForm.Visible = True
         usrsettingsForm.FormBorderStyle = FormBorderStyle.None

@@ -72,8 +72,9 @@ Module Errortrackingsystem
 
         End Try
         Try
-            ' Cleanup has its own Try, so a failed query still reaches the Return with "".
-            dr.Close()
+            ' Cleanup has its own Try, so a failed query still reaches the Return with "", and a query
+            ' that failed before any reader was made still closes the connection.
+            If dr IsNot Nothing Then dr.Close()
             cn.Close()
         Catch ex As Exception
 
@@ -135,7 +136,7 @@ Module Errortrackingsystem
         ' that pair.
         returnvalue = Retrevingfromerrorfile("ID", ConvertFrom, totypefile, handlederror)
         If returnvalue = "" Then
-            postingthecontent(handlederror)
+            postingthecontent(Uri.EscapeDataString(handlederror))
             Try
                 cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dramelorerrortracking & ";")
                 cn.Open()
@@ -194,7 +195,7 @@ Module Errortrackingsystem
 
         End Try
         Try
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             cn.Close()
         Catch ex As Exception
 
@@ -203,7 +204,7 @@ Module Errortrackingsystem
 
     Public Sub postingthecontent(ByVal contenttobeposted As String)
         ' Fields are appended as query-string pairs, so contenttobeposted must already be in
-        ' "name=value&..." form or be a bare error text.
+        ' "name=value&..." form or be a bare error text, its values URL-encoded by the caller.
         contenttobeposted = contenttobeposted + "&version=" + VersionNo + Buildid + "&sn=" + serialNumbers + "&ak=" + activationKey
         siteLink = errortrackingSitelink + contenttobeposted
 
@@ -213,6 +214,8 @@ Module Errortrackingsystem
         thread.CurrentUICulture = My.Application.UICulture
         ' The link and the row's index go with the thread, so a later post cannot change them.
         thread.Start(New String() {siteLink, indx})
+        ' The index belongs to this post alone: a later post, such as a handled error, deletes no row.
+        indx = ""
     End Sub
 
     Public Sub SendData(ByVal linkandindex As Object)
@@ -269,7 +272,7 @@ Module Errortrackingsystem
                     Dim tableame As String
                     tableame = "table_Errorlist"
                     updating(exceptionerror, handleerror, frmfile, tofle)
-                    postingthecontent(handleerror)
+                    postingthecontent(Uri.EscapeDataString(handleerror))
                     value = Retrevingfromerrorfile(failure, frmfile, tofle)
                     If value = "" Then
                         value = 0
@@ -320,7 +323,7 @@ Module Errortrackingsystem
 
         End Try
         Try
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             cn.Close()
         Catch ex As Exception
 
@@ -354,7 +357,7 @@ Module Errortrackingsystem
                 fail = dr(4)
                 passed = dr(5)
                 Exception = dr(6)
-                contenttopost = "idx=" + failed.ToString() + "&frm=" + tfrom + "&to=" + returnvale + "&ampt=" + index.ToString() + "&fail=" + fail.ToString() + "&pass=" + passed.ToString() + "&excptn=" + Exception
+                contenttopost = "idx=" + failed.ToString() + "&frm=" + Uri.EscapeDataString(tfrom) + "&to=" + Uri.EscapeDataString(returnvale) + "&ampt=" + index.ToString() + "&fail=" + fail.ToString() + "&pass=" + passed.ToString() + "&excptn=" + Uri.EscapeDataString(Exception)
                 ' indx is set before posting so that the acknowledgement in SendData deletes this
                 ' row.
                 indx = failed.ToString
@@ -365,7 +368,7 @@ Module Errortrackingsystem
 
         End Try
         Try
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             cn.Close()
         Catch ex As Exception
 
@@ -396,13 +399,13 @@ Module Errortrackingsystem
 
     Public Sub datesettings(Optional ByVal tablename As String = "")
         Dim date__1 As Date = Now.Date
-        ' The report is sent only on the exact day stored in addeddate, and then the next due day
-        ' moves five days on (day N to day N+5). Any other day clears reportsent so that the next
-        ' due day can send.
-        If date__1 = My.Settings.addeddate Then
+        ' The report is sent on the day stored in addeddate, or on the first later day the program
+        ' runs, and then the next due day is five days on from that day. A day before the due day
+        ' clears reportsent so that the next due day can send.
+        If date__1 >= My.Settings.addeddate Then
             If Not My.Settings.reportsent Then
                 Errortrackingsystem.retrevingerrorfromtable(tablename)
-                My.Settings.addeddate = My.Settings.addeddate.AddDays(5)
+                My.Settings.addeddate = date__1.AddDays(5)
                 My.Settings.reportsent = True
                 My.Settings.Save()
             End If

@@ -179,7 +179,7 @@ Partial Public Class FileConverter
             'filename
             Me.lblFileNameValue.Text = System.IO.Path.GetFileNameWithoutExtension(inputSelectedFile)
             'filetype
-            Me.lblFileTypeValue.Text = System.IO.Path.GetExtension(inputSelectedFile).Remove(0, 1)
+            Me.lblFileTypeValue.Text = System.IO.Path.GetExtension(inputSelectedFile).TrimStart("."c)
 
             'file size
             Me.lblFileLengthValue.Text = GetSize((New System.IO.FileInfo(inputSelectedFile)).Length)
@@ -234,20 +234,21 @@ Partial Public Class FileConverter
 
     Private Sub bOutputBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOutputBrowse.Click
         Try
-            Dim theOutputDialog As New SaveFileDialog()
-            theOutputDialog.Filter = "*.*|*.*"
-            ' The save dialog starts with the source name minus its extension. With no source
-            ' picked, the suggestion is empty.
-            theOutputDialog.FileName = System.IO.Path.GetFileNameWithoutExtension(Me.textboxSourcePath.Text)
+            Using theOutputDialog As New SaveFileDialog()
+                theOutputDialog.Filter = "*.*|*.*"
+                ' The save dialog starts with the source name minus its extension. With no source
+                ' picked, the suggestion is empty.
+                theOutputDialog.FileName = System.IO.Path.GetFileNameWithoutExtension(Me.textboxSourcePath.Text)
 
-            Dim theOutput As New DialogResult()
-            theOutput = theOutputDialog.ShowDialog()
-            If theOutput = DialogResult.OK Then
-                ' Any extension typed or chosen here is dropped. Picking D:\x\out.docx stores
-                ' D:\x\out. Cancelling keeps the previous destination.
-                textboxDestinationPath.Text = Path.GetDirectoryName(theOutputDialog.FileName) + "\" + Path.GetFileNameWithoutExtension(theOutputDialog.FileName)
+                Dim theOutput As New DialogResult()
+                theOutput = theOutputDialog.ShowDialog()
+                If theOutput = DialogResult.OK Then
+                    ' Any extension typed or chosen here is dropped. Picking D:\x\out.docx stores
+                    ' D:\x\out. Cancelling keeps the previous destination.
+                    textboxDestinationPath.Text = Path.GetDirectoryName(theOutputDialog.FileName) + "\" + Path.GetFileNameWithoutExtension(theOutputDialog.FileName)
 
-            End If
+                End If
+            End Using
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(ex.ToString)
             inserthandlederror(ex.ToString, "novalue", "novalue")

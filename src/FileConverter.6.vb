@@ -53,7 +53,8 @@ Partial Public Class FileConverter
 
             Dim totype As String = clickedbutton.Text.ToLower 'get the extension name to be converted to
             Dim strSourcefilepath As String = textboxSourcePath.Text
-            Dim strFromfileext As String = Path.GetExtension(textboxSourcePath.Text)
+            ' Lowercased, so "A.PDF" takes the PDF branches below as "a.pdf" does.
+            Dim strFromfileext As String = Path.GetExtension(textboxSourcePath.Text).ToLower
             ' The document path keys the error table by the extension with its dot, e.g. ".pdf".
             ' The audio/video path uses the extension without it.
             fromofficefile = strFromfileext
@@ -184,6 +185,7 @@ Partial Public Class FileConverter
                 Else
                     If System.IO.File.Exists(odfconverterPath) = False Then
                         dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.Couldnotconvert & My.Resources.Resources.SetupfilesMissing, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                        Exit Sub
                     End If
                     Dim docConversionParameters As String = " /I """ & strSourcefilepath + """ /O """ & strDestinationFilePath + """ /F  /P "
                     flowpanelFileConversions.Enabled = False
@@ -200,7 +202,7 @@ Partial Public Class FileConverter
             End If
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.ErrorinConversion & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            errortracking(ConvertFrom, totypefile, My.Resources.Resources.ErrorinConversion & ex.ToString)
+            errortracking(fromofficefile, toofficefile, My.Resources.Resources.ErrorinConversion & ex.ToString)
             flowpanelFileConversions.Enabled = True
             btnInputBrowse.Enabled = True
             btnCancel.Hide()
@@ -236,7 +238,7 @@ Partial Public Class FileConverter
             Return returnFile
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show((My.Resources.Resources.CouldnotconvertfromPDF) & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            errortracking(ConvertFrom, totypefile, My.Resources.Resources.CouldnotconvertfromPDF & ex.ToString)
+            errortracking(fromofficefile, toofficefile, My.Resources.Resources.CouldnotconvertfromPDF & ex.ToString)
             Return False
         End Try
     End Function
@@ -280,8 +282,9 @@ Partial Public Class FileConverter
     ''' </summary>
     Public Function ConvertImage(ByVal FromFile, ByVal ToFile)
         Try
-            Dim outImage As Bitmap = DevIL.DevIL.LoadBitmap(FromFile)
-            DevIL.DevIL.SaveBitmap(ToFile, outImage)
+            Using outImage As Bitmap = DevIL.DevIL.LoadBitmap(FromFile)
+                DevIL.DevIL.SaveBitmap(ToFile, outImage)
+            End Using
             Return True
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.ErrorinConversion, My.Resources.Resources.strError, MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -405,6 +408,7 @@ Partial Public Class FileConverter
                     content = durationtext.Substring(index, 21)
                 End If
                 probeProcess.WaitForExit()
+                probeProcess.Close()
 
                 ' No Duration line, or a zero duration, means there is nothing to convert. content
                 ' is a field and can keep an earlier file's value, so the index < 0 test is what

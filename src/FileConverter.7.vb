@@ -33,9 +33,9 @@ Partial Public Class FileConverter
             If outData1.ToString.IndexOf("size=") <> -1 Then
                 Dim size1 As String = SubStringBetween(NoWhiteSpace(outData1.ToString), "size=", "kB")
                 ' A size of 0 means no output has been written yet, so progressvalue stays 0;
-                ' otherwise the time= value is rounded to a whole number.
+                ' otherwise the time= value, written with a dot, is rounded to a whole number.
                 If size1 <> 0 Then 'Checks if size is not zero to start the conversion process or progress value 
-                    progressvalue = CULng(CDec(SubStringBetween(NoWhiteSpace(outData1.ToString), "time=", "bitrate")))
+                    progressvalue = CULng(Decimal.Parse(SubStringBetween(NoWhiteSpace(outData1.ToString), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
                 End If
                 ' A Maximum of exactly 100 is read as "length unknown", so the bar is held at a
                 ' fixed 50 instead of following time=.
@@ -408,9 +408,11 @@ Partial Public Class FileConverter
             If BackgroundWorkerDocumentConversion.CancellationPending Then e.Cancel = True
         Catch ee As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert + ee.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            errortracking(ConvertFrom, totypefile, ee.ToString, "")
+            errortracking(fromofficefile, toofficefile, ee.ToString, "")
             ' A failure to start or run the converter clears openofficeconnection.
             openofficeconnection = False
+            ' The completion handler then sees the failure, so it opens nothing.
+            Throw
         End Try
 
     End Sub
@@ -441,7 +443,9 @@ Partial Public Class FileConverter
                 ' which always calls it.
                 processAfterConversion()
             Else
-                dlgMsgBox.DlgMsgBox_show(e.Result.ToString)
+                ' The worker has shown and tracked its failure; e.Result cannot be read when
+                ' e.Error is set.
+                dlgMsgBox.DlgMsgBox_show(My.Resources.ErrorinConversion, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End If
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(ex.ToString)
@@ -473,7 +477,7 @@ Partial Public Class FileConverter
             If BackgroundWorkerPdftoHtml.CancellationPending Then e.Cancel = True
         Catch ee As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert + ee.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            errortracking(ConvertFrom, totypefile, ee.ToString, "")
+            errortracking(fromofficefile, toofficefile, ee.ToString, "")
         End Try
     End Sub
 
@@ -488,11 +492,14 @@ Partial Public Class FileConverter
         Try
             ' The image is loaded into a Bitmap and then saved to the output path; any failure is
             ' shown and tracked as a failed conversion.
-            Dim bmpNew As System.Drawing.Bitmap = DevIL.DevIL.LoadBitmap(strFileToProcess)
-            DevIL.DevIL.SaveBitmap(strFileProcessed, bmpNew)
+            Using bmpNew As System.Drawing.Bitmap = DevIL.DevIL.LoadBitmap(strFileToProcess)
+                DevIL.DevIL.SaveBitmap(strFileProcessed, bmpNew)
+            End Using
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert + ex.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             errortracking(ConvertFrom, totypefile, ex.ToString, "")
+            ' The completion handler then sees the failure, so it opens nothing.
+            Throw
         End Try
     End Sub
 

@@ -88,9 +88,9 @@ Partial Public Class FileConverter
             For Each Item In objFolder.Items
                 Dim filePath As String = Path.GetFileName(MovieFullPath)
                 If Item.Name = Path.GetFileName(MovieFullPath) Then
-                    ' Returns whatever the Shell reports in that details column for the item whose
-                    ' name matches; no match or a missing file gives "".
-                    FileLenght = objFolder.GetDetailsOf(Item, 21).ToString
+                    ' Returns what the Shell reports in its Length column (27 since Windows Vista) for
+                    ' the item whose name matches; no match or a missing file gives "".
+                    FileLenght = objFolder.GetDetailsOf(Item, 27).ToString
                     Exit For
                 End If
             Next
@@ -132,7 +132,7 @@ Partial Public Class FileConverter
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert & ex.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
-            errortracking(ConvertFrom, totypefile, ex.ToString, "")
+            errortracking(fromofficefile, toofficefile, ex.ToString, "")
         End Try
     End Sub
 

@@ -37,7 +37,7 @@ Partial Public Class FolderConverter
                 End If
 
                 'get an array of all the files with the file extension as input from the folder
-                If fromfiletype = "*.pdf" Then
+                If fromfiletype.ToLower = "*.pdf" Then
                     If tofiletype = "html" Then
                         Dim itemtoconvertcount As Integer = filenamefrmfolder.Length   ' get the number of files to be converted
                         Dim itemIterator As Integer = 1
@@ -61,9 +61,9 @@ Partial Public Class FolderConverter
                             outputFileName = textboxDestinationFolder.Text + "\" + Path.GetFileName(Path.ChangeExtension(sourceFile, "." + tofiletype))
                             ' For HTML the output is a folder named like the target file, so the
                             ' collision check looks for a folder, e.g. dest\report.html.
-                            If Directory.Exists(outputFileName) Then
+                            While Directory.Exists(outputFileName)
                                 outputFileName = Path.GetDirectoryName(outputFileName) + "\" + Path.GetFileNameWithoutExtension(outputFileName) + My.Resources.SameFileName + Path.GetExtension(outputFileName)
-                            End If
+                            End While
                             Directory.CreateDirectory(outputFileName)
                             ' Builds the base path inside that folder, e.g.
                             ' dest\report.html\report; the tool receives the source path and this
@@ -139,11 +139,11 @@ Partial Public Class FolderConverter
                         ' same name in different subfolders collide. For example,
                         ' C:\in\a\letter.odt to docx gives dest\letter.docx.
                         outputFileName = textboxDestinationFolder.Text + "\" + Path.GetFileName(Path.ChangeExtension(sourceFile, "." + tofiletype))
-                        If File.Exists(outputFileName) Then
+                        While File.Exists(outputFileName)
                             ' On a collision the SameFileName text is inserted before the
-                            ' extension; this is done once and the new name is not checked again.
+                            ' extension, until the name is free.
                             outputFileName = Path.GetDirectoryName(outputFileName) + "\" + Path.GetFileNameWithoutExtension(outputFileName) + My.Resources.SameFileName + Path.GetExtension(outputFileName)
-                        End If
+                        End While
                         ' Paths are quoted so names with spaces reach the converter as single
                         ' arguments.
                         arguments = " /I " + Chr(34) + sourceFile + Chr(34) + " /O " + Chr(34) + outputFileName + Chr(34) + " /F " + " /P "
@@ -163,20 +163,20 @@ Partial Public Class FolderConverter
                     processAfterConversion()
                 End If
             End If
-            ' Runs after both success and a failed validation, so the controls are never left
-            ' disabled after a normal return.
-            flowpanelFldrConversions.Enabled = True
-            btnFrmfldBrowse.Enabled = True
-            textboxDestinationFolder.Enabled = True
-            comboboxFromFileType.Enabled = True
-            btnToFldrBrowse.Enabled = True
-            btnCancel.Hide()
-
-            closeProgressStatus()
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Selectavalidconversion + ex.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             inserthandlederror(My.Resources.Selectavalidconversion + ex.ToString, "novalue", "novalue")
         End Try
+        ' Runs after success, a failed validation and a failure in the batch, so the controls are
+        ' never left disabled.
+        flowpanelFldrConversions.Enabled = True
+        btnFrmfldBrowse.Enabled = True
+        textboxDestinationFolder.Enabled = True
+        comboboxFromFileType.Enabled = True
+        btnToFldrBrowse.Enabled = True
+        btnCancel.Hide()
+
+        closeProgressStatus()
 
     End Sub
 
@@ -212,9 +212,9 @@ Partial Public Class FolderConverter
                 If operationCanceled Then Exit For
                 updateProgressStatus(Math.Round(itemIterator / itemtoconvertcount * 100), My.Resources.Converting + itemIterator.ToString + "/" + itemtoconvertcount.ToString + "- " + sourceFile)
                 outputFileName = textboxDestinationFolder.Text + "\" + Path.GetFileName(Path.ChangeExtension(sourceFile, conversionExtension))
-                If File.Exists(outputFileName) Then
+                While File.Exists(outputFileName)
                     outputFileName = Path.GetDirectoryName(outputFileName) + "\" + Path.GetFileNameWithoutExtension(outputFileName) + My.Resources.SameFileName + Path.GetExtension(outputFileName)
-                End If
+                End While
                 BackgroundWorkerImage.RunWorkerAsync(New Object() {sourceFile, outputFileName})
                 While BackgroundWorkerImage.IsBusy
                     Application.DoEvents()
@@ -312,9 +312,9 @@ Partial Public Class FolderConverter
                     updateProgressStatus(0, processstatus)
                     Dim outputFileName As String
                     outputFileName = (textboxDestinationFolder.Text + "\" + Path.GetFileName(Path.ChangeExtension(sourceFile, toFiletype)))
-                    If File.Exists(outputFileName) Then
+                    While File.Exists(outputFileName)
                         outputFileName = Path.GetDirectoryName(outputFileName) + "\" + Path.GetFileNameWithoutExtension(outputFileName) + My.Resources.SameFileName + Path.GetExtension(outputFileName)
-                    End If
+                    End While
                     ' -y makes FFmpeg overwrite without asking, which is needed because it runs
                     ' with no window and no input to answer a prompt. The name has already been
                     ' checked for collisions above.
@@ -398,13 +398,18 @@ Partial Public Class FolderConverter
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(ex.ToString, My.Resources.Warning, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             inserthandlederror(ex.ToString, "novalue", "novalue")
-            flowpanelFldrConversions.Enabled = True
-            btnFrmfldBrowse.Enabled = True
-            textboxDestinationFolder.Enabled = True
-            comboboxFromFileType.Enabled = True
-            btnToFldrBrowse.Enabled = True
-            btnCancel.Hide()
-            closeProgressStatus()
+            ' The form's controls belong to the UI thread, so they are changed there.
+            Me.Invoke(Sub()
+                          flowpanelFldrConversions.Enabled = True
+                          btnFrmfldBrowse.Enabled = True
+                          textboxDestinationFolder.Enabled = True
+                          comboboxFromFileType.Enabled = True
+                          btnToFldrBrowse.Enabled = True
+                          btnCancel.Hide()
+                          closeProgressStatus()
+                      End Sub)
+            ' The completion handler then reports the file as failed, not as finished.
+            Throw
         End Try
     End Sub
 
@@ -432,9 +437,10 @@ Partial Public Class FolderConverter
             If (output.ToString.IndexOf("size=") <> -1) Then
                 Dim maxbitratetext As String = StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output.ToString), "size=", "kB")
                 ' Takes the text between "time=" and "bitrate" with whitespace removed and rounds
-                ' it to whole seconds, e.g. "time=45.67bitrate" gives 46. This is compared against
+                ' it to whole seconds, e.g. "time=45.67bitrate" gives 46 whatever the machine's
+                ' number format. This is compared against
                 ' the Maximum, which holds the duration in seconds.
-                Dim currentBitRate As Integer = CULng(CDec(StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output.ToString), "time=", "bitrate")))
+                Dim currentBitRate As Integer = CULng(Decimal.Parse(StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output.ToString), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
                 ' A Maximum of 100 means no duration was found, so the bar is pinned at halfway
                 ' because the real fraction is unknown.
                 If progressbarConversionStatus.Maximum = 100 Then
@@ -452,8 +458,8 @@ Partial Public Class FolderConverter
     End Sub
 
     ''' <summary>
-    ''' Shared by all five workers, so success or error is reported once per file. FFmpeg worker
-    ''' exceptions are caught inside its DoWork, so e.Error is never set for that worker.
+    ''' Shared by all five workers, so success or error is reported once per file. A worker whose
+    ''' DoWork fails rethrows after its own report, so e.Error is set.
     ''' </summary>
     Private Sub BackgroundWorkerFFmpeg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted, BackgroundWorkerDocumentConversion.RunWorkerCompleted, BackgroundWorkerPdftoHtml.RunWorkerCompleted, BackgroundWorkerforflvtool.RunWorkerCompleted, BackgroundWorkerImage.RunWorkerCompleted
 

@@ -357,12 +357,13 @@ Partial Public Class FolderConverter
 
     Private Sub btnToBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToFldrBrowse.Click
         Try
-            Dim dlgFolder As New FolderBrowserDialog()
+            Using dlgFolder As New FolderBrowserDialog()
 
-            ' On cancel the current destination is left unchanged.
-            If dlgFolder.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                textboxDestinationFolder.Text = dlgFolder.SelectedPath
-            End If
+                ' On cancel the current destination is left unchanged.
+                If dlgFolder.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    textboxDestinationFolder.Text = dlgFolder.SelectedPath
+                End If
+            End Using
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(ex.ToString, My.Resources.Warning,
                                         MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -121,6 +121,8 @@ Partial Public Class FolderConverter
                 Return bmpButtons
             Case ".exr"
                 Return exrButtons
+            Case ".raw"
+                Return rawButtons
             Case ".pcx"
                 Return pcxButtons
             Case ".psd"

@@ -95,7 +95,7 @@ Partial Public Class FolderConverter
             If Me.BackgroundWorkerDocumentConversion.IsBusy = True Then
 
                 BackgroundWorkerDocumentConversion.CancelAsync()
-                odfConverterProcess.Kill()
+                If Not odfConverterProcess.HasExited Then odfConverterProcess.Kill()
                 backgroundworkerdocumentconversion.Dispose()
 
             End If
@@ -103,7 +103,7 @@ Partial Public Class FolderConverter
             If Me.BackgroundWorkerPdftoHtml.IsBusy = True Then
                 backgroundworkerpdftohtml.CancelAsync()
                 backgroundworkerpdftohtml.Dispose()
-                pdftohtmlProcess.Kill()
+                If Not pdftohtmlProcess.HasExited Then pdftohtmlProcess.Kill()
 
             End If
 
@@ -169,6 +169,8 @@ Partial Public Class FolderConverter
             Errortrackingsystem.inserthandlederror(ex.ToString, "novalue", "novalue")
             ' This is cleared when starting or waiting on the converter throws.
             openofficeconnection = False
+            ' The completion handler then reports the file as failed, not as finished.
+            Throw
 
         End Try
 
@@ -226,14 +228,16 @@ Partial Public Class FolderConverter
 
         Try
 
-            Dim bmp As Bitmap = DevIL.DevIL.LoadBitmap(filetoconvert)
-            DevIL.DevIL.SaveBitmap(destinationfile, bmp)
+            Using bmp As Bitmap = DevIL.DevIL.LoadBitmap(filetoconvert)
+                DevIL.DevIL.SaveBitmap(destinationfile, bmp)
+            End Using
 
         Catch ex As Exception
             ' Error dialogs in the DoWork handlers are shown from the worker thread, not the UI
             ' thread.
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.Couldnotconvert & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Errortrackingsystem.inserthandlederror(My.Resources.Resources.Couldnotconvert & ex.ToString, "novalue", "novalue")
+            Throw
         End Try
     End Sub
 

@@ -8,8 +8,8 @@ Public Class PdfSettings
     Public cancelConversion As Boolean
 
     ''' <summary>
-    ''' OK appends " -f start -l end -b spacing -z zoom", each with a leading space. For example,
-    ''' pages 2 to 5 give " -f 2 -l 5 -b ... -z ...".
+    ''' OK sets " -f start -l end -b spacing -z zoom", each with a leading space. For example,
+    ''' pages 2 to 5 give " -f 2 -l 5 -b ... -z ...", and all pages give " -b ... -z ...".
     ''' </summary>
     Public pdfConversionParameters As String = ""
     Public spacenumber As String = ""
@@ -130,6 +130,8 @@ Public Class PdfSettings
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim DlgMsgBoxText As String = ""
+        ' Set anew on each OK, so an earlier conversion's page range is not kept.
+        pdfConversionParameters = ""
 
         spacenumber = Domainspacebetweencharacters.Text
         zoomnumber = Domainforzoomin.Text
@@ -137,9 +139,10 @@ Public Class PdfSettings
         endpagevalue = endpage.Text
 
 
-        ' In VB a String compared with Nothing is also True when it is empty, so this block runs
-        ' unless both page boxes are empty.
-        If Not (startpagevalue = Nothing And endpagevalue = Nothing) Then
+        ' The page boxes count only when a page range is chosen: with all pages they are disabled
+        ' but keep their text. In VB a String compared with Nothing is also True when it is empty,
+        ' so this block runs unless both page boxes are empty.
+        If comboboxforpages.SelectedIndex = 1 And Not (startpagevalue = Nothing And endpagevalue = Nothing) Then
             endpageval = Convert.ToInt32(endpagevalue)
             startpageval = Convert.ToInt32(startpagevalue)
 

@@ -176,12 +176,13 @@ Module StringExtensions
     Public Function calculateDurationInSeconds(ByVal strDuration As String)
         Try
             ' Expects "HH:MM:SS.ff". For "01:02:03.45" the seconds part is "03.45", so the result
-            ' is 3600 + 120 + 3 = 3723. Fix drops the fraction, and any parse failure returns 0.
+            ' is 3600 + 120 + 3 = 3723. Fix drops the fraction, and any parse failure returns 0. The
+            ' seconds are read with ffmpeg's dot whatever the machine's number format.
             Dim strHours As String = splitSeperatedByString(strDuration, ":")(0)
             Dim strMinutes As String = SubStringBetween(strDuration, ":", ":")
             Dim strSeconds As String = strDuration.Substring(strDuration.LastIndexOf(":") + 1, strDuration.Length - (strHours.Length + strMinutes.Length + 2))
             Dim strMilliSeconds As String = splitSeperatedByString(strDuration, ".")(1)
-            Dim intDuration As Integer = (CULng(Fix(CDec(strHours))) * 3600) + (CULng(Fix(CDec(strMinutes))) * 60) + CULng(Fix(CDec(strSeconds)))
+            Dim intDuration As Integer = (CULng(Fix(CDec(strHours))) * 3600) + (CULng(Fix(CDec(strMinutes))) * 60) + CULng(Fix(Decimal.Parse(strSeconds, Globalization.CultureInfo.InvariantCulture)))
 
             Return intDuration
         Catch ex2 As Exception
