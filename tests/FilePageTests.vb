@@ -63,15 +63,33 @@ Public Class FilePageTests
         Assert.Empty(Desktop.Messages)
     End Sub
 
+    ''' <summary>
+    ''' A file that is not an image, and a document tool that cannot start: the error is shown, the
+    ''' missing output is not opened, the after-conversion message is not shown, the page stays usable.
+    ''' </summary>
     <Fact>
-    Public Sub NotAnImageShowsTheErrorAndThePageStaysUsable()
+    Public Sub AFailedConversionShowsTheErrorAndOpensNothing()
         Desktop.Reset()
+        CalnoLio.My.Settings.afterConversion = 1
+        Dim record = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("CALNOLIO_RECORD", record)
         File.WriteAllText(Path.Combine(dir, "fake.png"), "text")
+        File.WriteAllText(Path.Combine(dir, "memo.odt"), "memo")
         Dim p = Open("fake.png")
         Convert(p, "Jpg")
-        Assert.Equal(2, Desktop.Messages.Count)
-        Assert.StartsWith(CalnoLio.My.Resources.Couldnotconvert, Desktop.Messages(0))
-        Assert.Equal(CalnoLio.My.Resources.ErrorinConversion, Desktop.Messages(1))
+        Dim tool = StringExtensions.odfconverterPath
+        StringExtensions.odfconverterPath = Path.Combine(dir, "memo.odt") ' there, but not a program
+        Try
+            Convert(Open("memo.odt"), "Docx")
+        Finally
+            StringExtensions.odfconverterPath = tool
+        End Try
+        Assert.Equal(4, Desktop.Messages.Count)
+        For i = 0 To 2 Step 2
+            Assert.StartsWith(CalnoLio.My.Resources.Couldnotconvert, Desktop.Messages(i))
+            Assert.Equal(CalnoLio.My.Resources.ErrorinConversion, Desktop.Messages(i + 1))
+        Next
+        Assert.Equal("", File.ReadAllText(record))
         Assert.True(p.btnInputBrowse.Enabled)
         Assert.False(p.progressbarConversionStatus.Visible)
     End Sub
@@ -96,6 +114,10 @@ Public Class FilePageTests
         MakePdf("book.pdf", "one", "two")
         Convert(Open("book.pdf"), "Html")
         Assert.Contains("two", File.ReadAllText(Path.Combine(dir, "book", "books.html")))
+        ' An extension in capitals is the same PDF.
+        MakePdf("NOTE.PDF", "three")
+        Convert(Open("NOTE.PDF"), "Html")
+        Assert.Contains("three", File.ReadAllText(Path.Combine(dir, "NOTE", "NOTEs.html")))
         Assert.Empty(Desktop.Messages)
     End Sub
 
@@ -121,6 +143,19 @@ Public Class FilePageTests
         Dim doc = File.ReadAllText(Path.Combine(dir, "book.doc"), System.Text.Encoding.Unicode)
         Assert.Contains("two", doc)
         Assert.DoesNotContain("three", doc)
+        ' A range typed and then given up for all pages, on the next conversion, converts all pages.
+        Desktop.OnShown(GetType(PdfSettings)) = Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                                   Dim s = DirectCast(f, PdfSettings)
+                                                                                   s.comboboxforpages.SelectedIndex = 1
+                                                                                   s.startpage.Value = 3
+                                                                                   s.endpage.Value = 3
+                                                                                   s.comboboxforpages.SelectedIndex = 0
+                                                                                   s.btnOK.PerformClick()
+                                                                               End Sub))
+        Convert(p, "Doc")
+        doc = File.ReadAllText(Path.Combine(dir, "book(1).doc"), System.Text.Encoding.Unicode)
+        Assert.Contains("one", doc)
+        Assert.Contains("three", doc)
     End Sub
 
     <Fact>
@@ -191,6 +226,22 @@ Public Class FilePageTests
         Next
         Assert.Equal(Enumerable.Repeat(CalnoLio.My.Resources.Conversionprocesscancelled, 3), Desktop.Messages)
         Assert.Equal("", File.ReadAllText(record))
+    End Sub
+
+    ''' <summary>ffmpeg writes the length with a dot, also where the number format has a dot for thousands.</summary>
+    <Fact>
+    Public Sub TheLengthIsReadWhateverTheNumberFormat()
+        Desktop.Reset()
+        Run("ffmpeg", "-v error -f lavfi -i sine=d=600.5 " & Path.Combine(dir, "tone.au"))
+        Dim p = Open("tone.au")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Convert(p, "Ogg")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(600, p.progressbarConversionStatus.Maximum)
     End Sub
 
     <Fact>
