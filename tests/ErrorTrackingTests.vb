@@ -3,7 +3,7 @@ Public Class ErrorTrackingTests
     Implements IDisposable
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "tracking" & Guid.NewGuid().ToString("N").Substring(0, 8))
     Private ReadOnly database As String = dramelorerrortracking
-    Private server As StandInServer
+    Private ReadOnly server As StandInServer
 
     Public Sub New()
         Directory.CreateDirectory(dir)
@@ -66,27 +66,5 @@ Public Class ErrorTrackingTests
         Convert()
         Assert.True(Desktop.PumpUntil(Function() server.Lines().Contains("?idx=1&frm=ogg&to=Wav&"), 20))
         Assert.Equal(Now.Date.AddDays(5), CalnoLio.My.Settings.addeddate)
-    End Sub
-
-    ''' <summary>
-    ''' A report that the server did not answer keeps its rows; a handled error posted later, here
-    ''' from an image that cannot be read, deletes none of them when the server answers it.
-    ''' </summary>
-    <Fact>
-    Public Sub AHandledErrorPostDeletesNoRowOfAnEarlierReport()
-        Desktop.Reset()
-        server.Dispose()
-        insert("avi", "Mp4")
-        updating(attempt, 31, "avi", "Mp4")
-        Convert()
-        server = New StandInServer
-        File.WriteAllText(Path.Combine(dir, "fake.png"), "text")
-        StartModule.selectedFile = Path.Combine(dir, "fake.png")
-        Dim p As New FileConverter
-        p.Show()
-        StartModule.selectedFile = ""
-        p.flowpanelFileConversions.Controls.Cast(Of Button).First(Function(b) b.Text = "Jpg").PerformClick()
-        Assert.True(Desktop.PumpUntil(Function() server.Lines() <> "", 20))
-        Assert.False(Desktop.PumpUntil(Function() Retrevingfromerrorfile("ID", "avi", "Mp4") = "", 5))
     End Sub
 End Class

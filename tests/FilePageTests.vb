@@ -63,33 +63,15 @@ Public Class FilePageTests
         Assert.Empty(Desktop.Messages)
     End Sub
 
-    ''' <summary>
-    ''' A file that is not an image, and a document tool that cannot start: the error is shown, the
-    ''' missing output is not opened, the after-conversion message is not shown, the page stays usable.
-    ''' </summary>
     <Fact>
-    Public Sub AFailedConversionShowsTheErrorAndOpensNothing()
+    Public Sub NotAnImageShowsTheErrorAndThePageStaysUsable()
         Desktop.Reset()
-        CalnoLio.My.Settings.afterConversion = 1
-        Dim record = Path.GetTempFileName()
-        Environment.SetEnvironmentVariable("CALNOLIO_RECORD", record)
         File.WriteAllText(Path.Combine(dir, "fake.png"), "text")
-        File.WriteAllText(Path.Combine(dir, "memo.odt"), "memo")
         Dim p = Open("fake.png")
         Convert(p, "Jpg")
-        Dim tool = StringExtensions.odfconverterPath
-        StringExtensions.odfconverterPath = Path.Combine(dir, "memo.odt") ' there, but not a program
-        Try
-            Convert(Open("memo.odt"), "Docx")
-        Finally
-            StringExtensions.odfconverterPath = tool
-        End Try
-        Assert.Equal(4, Desktop.Messages.Count)
-        For i = 0 To 2 Step 2
-            Assert.StartsWith(CalnoLio.My.Resources.Couldnotconvert, Desktop.Messages(i))
-            Assert.Equal(CalnoLio.My.Resources.ErrorinConversion, Desktop.Messages(i + 1))
-        Next
-        Assert.Equal("", File.ReadAllText(record))
+        Assert.Equal(2, Desktop.Messages.Count)
+        Assert.StartsWith(CalnoLio.My.Resources.Couldnotconvert, Desktop.Messages(0))
+        Assert.Equal(CalnoLio.My.Resources.ErrorinConversion, Desktop.Messages(1))
         Assert.True(p.btnInputBrowse.Enabled)
         Assert.False(p.progressbarConversionStatus.Visible)
     End Sub

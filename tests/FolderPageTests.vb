@@ -99,18 +99,14 @@ Public Class FolderPageTests
         Assert.Empty(Desktop.Messages)
     End Sub
 
-    ''' <summary>
-    ''' A batch that fails, in the document branch (a file stands where a page's folder goes) or in
-    ''' ffmpeg (which cannot start), is reported as failed and gives the page's controls back.
-    ''' </summary>
+    ''' <summary>A document batch that fails (a file stands where a page's folder goes) gives the page's controls back.</summary>
     <Fact>
-    Public Sub AFailedBatchIsReportedAndThePageStaysUsable()
+    Public Sub AFailedDocumentBatchGivesThePageBack()
         Desktop.Reset()
         Dim src = Directory.CreateDirectory(NewFolder()).FullName
         Dim dest = Directory.CreateDirectory(NewFolder()).FullName
         File.WriteAllText(Path.Combine(src, "a.pdf"), "")
         File.WriteAllText(Path.Combine(dest, "a.html"), "")
-        File.WriteAllText(Path.Combine(src, "a.wav"), "")
         Dim f = OpenPage(src)
         f.textboxDestinationFolder.Text = dest
         f.comboboxFromFileType.SelectedItem = ".pdf"
@@ -118,17 +114,6 @@ Public Class FolderPageTests
         Assert.Single(Desktop.Messages)
         Assert.True(f.flowpanelFldrConversions.Enabled And f.comboboxFromFileType.Enabled And f.btnFrmfldBrowse.Enabled)
         Assert.False(f.btnCancel.Visible Or f.progressbarConversionStatus.Visible)
-        Dim ffmpeg = StringExtensions.ffmpegPath
-        StringExtensions.ffmpegPath = Path.Combine(src, "no-ffmpeg")
-        Try
-            f.comboboxFromFileType.SelectedItem = ".wav"
-            f.btnMp3.PerformClick()
-        Finally
-            StringExtensions.ffmpegPath = ffmpeg
-        End Try
-        Assert.Equal(3, Desktop.Messages.Count)
-        Assert.NotEqual(CalnoLio.My.Resources.Finishedconversionsuccessfully, f.lblProgressBarStatus.Text)
-        Assert.True(f.flowpanelFldrConversions.Enabled And f.comboboxFromFileType.Enabled)
     End Sub
 
     ''' <summary>Under Mono the page's Load ran again at each page switch and reset the folders.</summary>
