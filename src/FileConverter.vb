@@ -1,3 +1,13 @@
+Imports System.Windows.Forms
+Imports System.Management
+Imports System.CodeDom.Compiler
+Imports CodeVendor.Controls
+Imports cli_uretypes
+Imports CalnoLio.Functions
+Imports System.IO.Path
+Imports DevIL
+Imports CalnoLio.C_Structs
+
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FileConverter
     Inherits System.Windows.Forms.Form
