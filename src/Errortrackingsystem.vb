@@ -162,12 +162,12 @@ Module Errortrackingsystem
     End Sub
 
     Public Sub retrevingthetable(ByVal tablename As String)
-        Dim failed As String
+        Dim toFile As String
         Dim tfrom As String
         Dim returnvale As String
         Dim fail As Integer
         Dim passed As Integer
-        Dim Exception As String
+        Dim handledError As String
         Dim ampt As String
         Try
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dramelorerrortracking & ";")
@@ -182,12 +182,12 @@ Module Errortrackingsystem
             dr.Read()
             returnvale = dr(0)
             tfrom = dr(1)
-            failed = dr(2)
+            toFile = dr(2)
             ampt = dr(3)
             fail = dr(4)
             passed = dr(5)
-            Exception = dr(6)
-            returnvale = "idx=" + returnvale.ToString() + "&frm=" + tfrom + "&to=" + failed + "&ampt=" + ampt.ToString() + "&fail=" + fail.ToString() + "&pass=" + passed.ToString() + "&excptn=" + Exception
+            handledError = dr(6)
+            returnvale = "idx=" + returnvale + "&frm=" + tfrom + "&to=" + toFile + "&ampt=" + ampt + "&fail=" + fail.ToString() + "&pass=" + passed.ToString() + "&excptn=" + handledError
             ' This appends rather than replaces, so Contenttopost grows across calls until
             ' something resets it.
             Contenttopost = Contenttopost + returnvale
@@ -208,7 +208,7 @@ Module Errortrackingsystem
         contenttobeposted = contenttobeposted + "&version=" + VersionNo + Buildid + "&sn=" + serialNumbers + "&ak=" + activationKey
         siteLink = errortrackingSitelink + contenttobeposted
 
-        Dim request__1 As WebRequest = WebRequest.Create(siteLink)
+        Dim request As WebRequest = WebRequest.Create(siteLink)
         Dim thread As New System.Threading.Thread(AddressOf SendData)
         ' The background thread gets the application's UI culture instead of the default.
         thread.CurrentUICulture = My.Application.UICulture
@@ -222,31 +222,31 @@ Module Errortrackingsystem
         Dim getreceivedstring As String = ""
         Try
             ' Create the request.
-            Dim request__1 As WebRequest = WebRequest.Create(linkandindex(0))
+            Dim request As WebRequest = WebRequest.Create(linkandindex(0))
 
             ' Set the Method to POST.
-            request__1.Method = "POST"
-            request__1.ContentType = "application/x-www-form-urlencoded"
+            request.Method = "POST"
+            request.ContentType = "application/x-www-form-urlencoded"
             ' Send a request to the Internet resource and wait for
             ' the response.              
             ' Note: you can't use an HttpWebRequest directly. You 
             ' must let WebRequest create it for you.
-            Dim dataStream__2 As Stream = request__1.GetRequestStream()
-            dataStream__2.Close()
-            Dim response__3 As WebResponse = request__1.GetResponse()
+            Dim dataStream As Stream = request.GetRequestStream()
+            dataStream.Close()
+            Dim response As WebResponse = request.GetResponse()
 
             ' Get the response stream.
-            dataStream__2 = response__3.GetResponseStream()
+            dataStream = response.GetResponseStream()
 
             ' Read the response into a Stream object.
-            Dim reader As New StreamReader(dataStream__2)
+            Dim reader As New StreamReader(dataStream)
 
             ' Read the contents.
             getreceivedstring = reader.ReadToEnd()
             ' Cleanup the streams and the response.
             reader.Close()
-            dataStream__2.Close()
-            response__3.Close()
+            dataStream.Close()
+            response.Close()
             ' A reply containing "~" counts as an acknowledgement and deletes the row whose ID is
             ' in indx. Any other reply, or an exception, leaves the row to be sent again at the
             ' next report.
@@ -269,8 +269,6 @@ Module Errortrackingsystem
                 Dim returnvalue As String
                 returnvalue = Retrevingfromerrorfile("ID", frmfile, tofle, handleerror)
                 If returnvalue = "" Then
-                    Dim tableame As String
-                    tableame = "table_Errorlist"
                     updating(exceptionerror, handleerror, frmfile, tofle)
                     postingthecontent(Uri.EscapeDataString(handleerror))
                     value = Retrevingfromerrorfile(failure, frmfile, tofle)
@@ -332,35 +330,35 @@ Module Errortrackingsystem
     End Function
 
     Public Sub retrevingerrorfromtable(ByVal tablename As String)
-        Dim index As String
-        Dim failed As String
+        Dim attempts As String
+        Dim id As String
         Dim tfrom As String
-        Dim returnvale As String
+        Dim toFile As String
         Dim fail As Integer
         Dim passed As Integer
-        Dim Exception As String
+        Dim handledError As String
         Dim ampt As Integer
         Dim contenttopost As String
-        Dim value As String
+        Dim query As String
         Try
             cn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dramelorerrortracking & ";")
             cn.Open()
-            value = " select * from " & tablename & " "
-            cmd = New OleDbCommand(value, cn)
+            query = " select * from " & tablename & " "
+            cmd = New OleDbCommand(query, cn)
             dr = cmd.ExecuteReader()
             While dr.Read()
 
-                failed = dr(0)
+                id = dr(0)
                 tfrom = dr(1)
-                returnvale = dr(2)
-                index = dr(3)
+                toFile = dr(2)
+                attempts = dr(3)
                 fail = dr(4)
                 passed = dr(5)
-                Exception = dr(6)
-                contenttopost = "idx=" + failed.ToString() + "&frm=" + Uri.EscapeDataString(tfrom) + "&to=" + Uri.EscapeDataString(returnvale) + "&ampt=" + index.ToString() + "&fail=" + fail.ToString() + "&pass=" + passed.ToString() + "&excptn=" + Uri.EscapeDataString(Exception)
+                handledError = dr(6)
+                contenttopost = "idx=" + id + "&frm=" + Uri.EscapeDataString(tfrom) + "&to=" + Uri.EscapeDataString(toFile) + "&ampt=" + attempts + "&fail=" + fail.ToString() + "&pass=" + passed.ToString() + "&excptn=" + Uri.EscapeDataString(handledError)
                 ' indx is set before posting so that the acknowledgement in SendData deletes this
                 ' row.
-                indx = failed.ToString
+                indx = id
                 postingthecontent(contenttopost)
 
             End While
@@ -398,14 +396,14 @@ Module Errortrackingsystem
     End Sub
 
     Public Sub datesettings(Optional ByVal tablename As String = "")
-        Dim date__1 As Date = Now.Date
+        Dim today As Date = Now.Date
         ' The report is sent on the day stored in addeddate, or on the first later day the program
         ' runs, and then the next due day is five days on from that day. A day before the due day
         ' clears reportsent so that the next due day can send.
-        If date__1 >= My.Settings.addeddate Then
+        If today >= My.Settings.addeddate Then
             If Not My.Settings.reportsent Then
                 Errortrackingsystem.retrevingerrorfromtable(tablename)
-                My.Settings.addeddate = date__1.AddDays(5)
+                My.Settings.addeddate = today.AddDays(5)
                 My.Settings.reportsent = True
                 My.Settings.Save()
             End If
@@ -419,7 +417,6 @@ Module Errortrackingsystem
         ' The value is handed over through a module field, because sendFirstTimeData reads it when
         ' the thread runs.
         FirstTimeData = firstuser
-        Dim value As String = ""
         Dim thread As New System.Threading.Thread(AddressOf Errortrackingsystem.sendFirstTimeData)
         thread.CurrentUICulture = My.Application.UICulture
         thread.Start()
@@ -431,31 +428,31 @@ Module Errortrackingsystem
             ' is read and discarded.
             Dim firstuser = errortrackingSitelink + FirstTimeData
             ' Create the request.
-            Dim request__1 As WebRequest = WebRequest.Create(firstuser)
+            Dim request As WebRequest = WebRequest.Create(firstuser)
 
             ' Set the Method to POST.
-            request__1.Method = "POST"
-            request__1.ContentType = "application/x-www-form-urlencoded"
+            request.Method = "POST"
+            request.ContentType = "application/x-www-form-urlencoded"
             ' Send a request to the Internet resource and wait for
             ' the response.              
             ' Note: you can't use an HttpWebRequest directly. You 
             ' must let WebRequest create it for you.
-            Dim dataStream__2 As Stream = request__1.GetRequestStream()
-            dataStream__2.Close()
-            Dim response__3 As WebResponse = request__1.GetResponse()
+            Dim dataStream As Stream = request.GetRequestStream()
+            dataStream.Close()
+            Dim response As WebResponse = request.GetResponse()
 
             ' Get the response stream.
-            dataStream__2 = response__3.GetResponseStream()
+            dataStream = response.GetResponseStream()
 
             ' Read the response into a Stream object.
-            Dim reader As New StreamReader(dataStream__2)
+            Dim reader As New StreamReader(dataStream)
 
             ' Read the contents.
             Dim getreceivedstring = reader.ReadToEnd()
             ' Cleanup the streams and the response.
             reader.Close()
-            dataStream__2.Close()
-            response__3.Close()
+            dataStream.Close()
+            response.Close()
         Catch ex As Exception
 
         End Try
