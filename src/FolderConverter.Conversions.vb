@@ -13,17 +13,17 @@ Partial Public Class FolderConverter
                 btnOdt.Click, btnDocx.Click, btnHtml.Click, btnDoc.Click, btnOds.Click, btnOdp.Click, btnXlsx.Click, btnPptx.Click
 
         Try
-            Dim btnAdd As New System.Windows.Forms.Button
-            btnAdd = CType(sender, System.Windows.Forms.Button)
+            Dim clickedbutton As System.Windows.Forms.Button
+            clickedbutton = CType(sender, System.Windows.Forms.Button)
             If validateUserEntry() Then
                 dehighlightButton(buttonselected)
                 'highlight the selected button
-                highlightButton(btnAdd)
-                buttonselected = btnAdd
+                highlightButton(clickedbutton)
+                buttonselected = clickedbutton
                 Dim redirectText As String
                 ' The button text, lowercased, is used directly as the target extension, so it
                 ' must match the extension.
-                Dim tofiletype As String = btnAdd.Text.ToLower
+                Dim tofiletype As String = clickedbutton.Text.ToLower
                 Dim conversionExtension As String = "*." + tofiletype
                 ' The combo text is appended to "*" to form the search pattern, so it must include
                 ' the leading dot, as in "*.pdf".
@@ -187,13 +187,13 @@ Partial Public Class FolderConverter
         btnTga.Click, btnDds.Click, btnHdr.Click, btnJp2.Click, btnPsd.Click, btnVtf.Click, btnRgb.Click, btnRgba.Click, btnRaw.Click
         'start conversion of source file to particular format that requires just command: input file name and output file name
         If validateUserEntry() Then
-            Dim btnAdd As New System.Windows.Forms.Button
-            btnAdd = CType(sender, System.Windows.Forms.Button)
+            Dim clickedbutton As System.Windows.Forms.Button
+            clickedbutton = CType(sender, System.Windows.Forms.Button)
             dehighlightButton(buttonselected)
             'highlight the selected button
-            highlightButton(btnAdd)
-            buttonselected = btnAdd
-            Dim outputFileType As String = btnAdd.Text.ToLower
+            highlightButton(clickedbutton)
+            buttonselected = clickedbutton
+            Dim outputFileType As String = clickedbutton.Text.ToLower
             Dim conversionExtension As String = "." + outputFileType
             Dim fromfiletype As String = "*" + comboboxFromFileType.Text
             Dim filenamefrmfolder = GetFilesRecursive(textboxSourceFolder.Text, fromfiletype).ToArray
@@ -249,26 +249,26 @@ Partial Public Class FolderConverter
             If validateUserEntry() Then
 
                 'start video conversion through ffmpeg
-                Dim btnAdd As New System.Windows.Forms.Button
+                Dim clickedbutton As System.Windows.Forms.Button
 
                 ' Set to True before each batch; the FLV metadata step below depends on it.
                 processstateinformation = True
                 'Assignment of content in the btn control category
-                btnAdd = CType(sender, System.Windows.Forms.Button)
+                clickedbutton = CType(sender, System.Windows.Forms.Button)
                 dehighlightButton(buttonselected)
                 'highlight the selected button
-                highlightButton(btnAdd)
-                buttonselected = btnAdd
+                highlightButton(clickedbutton)
+                buttonselected = clickedbutton
 
                 Dim conversionParams As String = ""
                 Dim avsettingsWindow As New AVSettings
-                Dim sourceFileextension As String
+                Dim targetFileExtension As String
                 If My.Settings.askAVConversionSettings Then
-                    avsettingsWindow.AVsettings_Preload(btnAdd, Me, "")
+                    avsettingsWindow.AVsettings_Preload(clickedbutton, Me, "")
                     avsettingsWindow.ShowDialog()
-                    btnAdd.Enabled = True
+                    clickedbutton.Enabled = True
                     updateConversionList(comboboxFromFileType.Text)
-                    highlightButton(btnAdd)
+                    highlightButton(clickedbutton)
                     ' Leaves before any control is disabled, so nothing needs to be re-enabled
                     ' here.
                     If avsettingsWindow.cancelConversion = True Then
@@ -279,19 +279,19 @@ Partial Public Class FolderConverter
                     ' The settings string has the form "parameters,extension", split at the first
                     ' comma, e.g. "-ab 128k,mp3" gives parameters "-ab 128k" and extension "mp3".
                     ' The parameters themselves must not contain a comma.
-                    sourceFileextension = conversionParams.Substring(conversionParams.IndexOf(",") + 1)
+                    targetFileExtension = conversionParams.Substring(conversionParams.IndexOf(",") + 1)
                     conversionParams = conversionParams.Substring(0, conversionParams.IndexOf(","))
                 Else
                     ' Without the dialog, the defaults are looked up by the lowercased button text
                     ' and have the same "parameters,extension" form.
-                    conversionParams = avsettingsWindow.getAVConversionParameters(FileConverter.getDefaultConversionSubParameters(btnAdd.Text.ToLower))
-                    sourceFileextension = conversionParams.Substring(conversionParams.IndexOf(",") + 1)
+                    conversionParams = avsettingsWindow.getAVConversionParameters(FileConverter.getDefaultConversionSubParameters(clickedbutton.Text.ToLower))
+                    targetFileExtension = conversionParams.Substring(conversionParams.IndexOf(",") + 1)
                     conversionParams = conversionParams.Substring(0, conversionParams.IndexOf(","))
                 End If
 
                 Dim fromfiletype As String = "*" + comboboxFromFileType.Text
                 Dim filenamefrmfolder = GetFilesRecursive(textboxSourceFolder.Text, fromfiletype).ToArray
-                Dim toFiletype As String = "." + sourceFileextension
+                Dim toFiletype As String = "." + targetFileExtension
                 Dim itemtoconvertcount As Integer = filenamefrmfolder.Length
                 Dim itemIterator As Integer = 1
 
@@ -328,7 +328,7 @@ Partial Public Class FolderConverter
                         Application.DoEvents()
                     End While
                     'Check if its a flv movie,.  if yes, then flvtool set meta info
-                    If (processstateinformation = True) And (btnAdd.Text = "Flv") Then
+                    If (processstateinformation = True) And (clickedbutton.Text = "Flv") Then
                         If File.Exists(StringExtensions.flvtool) Then
                             Dim metaTagText As String = " -CU " + Chr(34) + outputFileName + Chr(34)
                             BackgroundWorkerforflvtool.RunWorkerAsync(New Object() {metaTagText})
@@ -364,7 +364,7 @@ Partial Public Class FolderConverter
         Try
             Dim args() As Object = CType(e.Argument, Object())
             Dim Conversion_Command = args(0)
-            Dim fileinfo As StreamReader = Nothing
+            Dim errorReader As StreamReader = Nothing
             ' The same Process object is configured and started again for every file, so
             ' ffmpeg_process must already exist.
             With ffmpeg_process.StartInfo
@@ -382,14 +382,14 @@ Partial Public Class FolderConverter
                 ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
             Catch ex As System.ComponentModel.Win32Exception
             End Try
-            'Read ffmpeg output (maximum bitrate)
-            fileinfo = ffmpeg_process.StandardError
-            Dim value_file As String
+            'Read ffmpeg output
+            errorReader = ffmpeg_process.StandardError
+            Dim line As String
             ' FFmpeg writes its progress to standard error, so that stream is read line by line.
             ' The sleep limits updates to about two per half second of reading.
             While Not ffmpeg_process.HasExited
-                value_file = fileinfo.ReadLine
-                BackgroundWorker1.ReportProgress(0, value_file)
+                line = errorReader.ReadLine
+                BackgroundWorker1.ReportProgress(0, line)
                 Thread.Sleep(500)
             End While
             ' Cancel asks the worker to stop before it kills ffmpeg, so the file ends as cancelled.
@@ -423,7 +423,7 @@ Partial Public Class FolderConverter
                 ' The header line looks like "Duration: 00:01:30.00, start..."; the part between
                 ' "Duration:" and the next comma is turned into seconds and becomes the progress
                 ' bar Maximum.
-                Dim duration As String = StringExtensions.calculateDurationInSeconds((StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output.ToString), "Duration:", ",")))
+                Dim duration As String = StringExtensions.calculateDurationInSeconds((StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output), "Duration:", ",")))
                 ' A zero duration would leave the bar with no range, so 100 is used instead as a
                 ' marker.
                 If duration <> 0 Then
@@ -434,21 +434,21 @@ Partial Public Class FolderConverter
             End If
 
             'Update current position in status bar
-            If (output.ToString.IndexOf("size=") <> -1) Then
-                Dim maxbitratetext As String = StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output.ToString), "size=", "kB")
+            If (output.IndexOf("size=") <> -1) Then
+                Dim sizeText As String = StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output), "size=", "kB")
                 ' Takes the text between "time=" and "bitrate" with whitespace removed and rounds
                 ' it to whole seconds, e.g. "time=45.67bitrate" gives 46 whatever the machine's
                 ' number format. This is compared against
                 ' the Maximum, which holds the duration in seconds.
-                Dim currentBitRate As Integer = CULng(Decimal.Parse(StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output.ToString), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
+                Dim currentTime As Integer = CULng(Decimal.Parse(StringExtensions.SubStringBetween(StringExtensions.NoWhiteSpace(output), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
                 ' A Maximum of 100 means no duration was found, so the bar is pinned at halfway
                 ' because the real fraction is unknown.
                 If progressbarConversionStatus.Maximum = 100 Then
-                    currentBitRate = 50
+                    currentTime = 50
                 End If
                 ' Percent is truncated and remaining time is Maximum minus current, e.g. 46 of 90
                 ' seconds shows 51% and 44 seconds left.
-                updateProgressStatus(currentBitRate, My.Settings.tempfolder + ", " + Int(CDbl(currentBitRate) / CDbl(progressbarConversionStatus.Maximum) * 100).ToString + "%" + ", " + StringExtensions.convertsecondstoTime((progressbarConversionStatus.Maximum - currentBitRate).ToString))
+                updateProgressStatus(currentTime, My.Settings.tempfolder + ", " + Int(CDbl(currentTime) / CDbl(progressbarConversionStatus.Maximum) * 100).ToString + "%" + ", " + StringExtensions.convertsecondstoTime((progressbarConversionStatus.Maximum - currentTime).ToString))
             End If
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(ex.ToString, My.Resources.Warning, MessageBoxButtons.OK, MessageBoxIcon.Warning)

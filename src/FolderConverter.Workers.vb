@@ -10,7 +10,7 @@ Partial Public Class FolderConverter
 
 #End Region
 
-#Region "Function_Xml_Read"
+#Region "Open converted folder"
     Private Sub checkAndOpenConvertedFolder()
 
         ' Open Converted Folder
@@ -144,16 +144,16 @@ Partial Public Class FolderConverter
         ' 1 holds the converter's path.
         Dim args As Object() = CType(e.Argument, Object())
 
-        Dim name_And_location_Of_Filetoconvert As String = args(0)
-        Dim path_To_SoffPy As String = args(1)
+        Dim converter_Arguments As String = args(0)
+        Dim path_To_Converter As String = args(1)
         ' Starting Conversion. Taken out of the function so we can 
         ' wrap it inside a thread.
 
         Try
             With odfConverterProcess.StartInfo()
 
-                .Arguments = name_And_location_Of_Filetoconvert
-                .FileName = path_To_SoffPy
+                .Arguments = converter_Arguments
+                .FileName = path_To_Converter
                 .CreateNoWindow = True
                 .UseShellExecute = False
             End With
@@ -180,11 +180,11 @@ Partial Public Class FolderConverter
     ''' Update Progress Status Based on User State
     ''' </summary>
     Private Sub BackgroundWorkerDocumentConverter_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorkerDocumentConversion.ProgressChanged
-        Dim error_message As String
+        Dim status_message As String
         ' UserState must not be Nothing, or ToString throws. The bar always shows 40 here,
         ' whatever the message says.
-        error_message = StringExtensions.NoWhiteSpace(e.UserState.ToString)
-        updateProgressStatus(40, error_message.ToString)
+        status_message = StringExtensions.NoWhiteSpace(e.UserState.ToString)
+        updateProgressStatus(40, status_message)
     End Sub
 
     ''' <summary>
@@ -195,7 +195,7 @@ Partial Public Class FolderConverter
         ' sender is only needed if we add a progress bar
         Dim args As Object() = CType(e.Argument, Object())
         Dim pdftohtml_Arguments As String = args(0)
-        Dim errormessage_from_pdftohtml As String = args(1)
+        Dim path_To_pdftohtml As String = args(1)
 
         Try
             With pdftohtmlProcess.StartInfo()
@@ -264,7 +264,7 @@ Partial Public Class FolderConverter
         Dim args As Object() = CType(e.Argument, Object())
         Dim pdftool_Arguments As String = args(0)
         Dim getfilename As Object
-        Dim inputfile As String = args(1)
+        Dim outputfile As String = args(1)
 
         Try
             With pdftodocProcess.StartInfo()
@@ -277,9 +277,9 @@ Partial Public Class FolderConverter
             End With
             pdftodocProcess.Start()
             pdftodocProcess.WaitForExit()
-            ' This is built only after the converter exits, by swapping the input's extension for
-            ' .doc. For example, C:\in\report.pdf gives C:\in\report.doc.
-            getfilename = Path.GetDirectoryName(inputfile) & "\" & Path.GetFileNameWithoutExtension(inputfile) & ".doc"
+            ' This is built only after the converter exits, by adding .doc to the output path the
+            ' tool was given. For example, dest\report\report gives dest\report\report.doc.
+            getfilename = Path.GetDirectoryName(outputfile) & "\" & Path.GetFileNameWithoutExtension(outputfile) & ".doc"
 
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Resources.Couldnotconvert & ex.ToString, My.Resources.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
