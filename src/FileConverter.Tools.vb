@@ -105,11 +105,11 @@ Partial Public Class FileConverter
     ' This event handler slugs off the pdf to doc converting process
     Private Sub BackgroundWorkerPdftoDoc_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) _
         Handles BackgroundWorkerforpdftodoc.DoWork
-        ' e.Argument must be an Object array: the tool arguments at index 0 and the source file
-        ' path at index 1.
+        ' e.Argument must be an Object array: the tool arguments at index 0 and the destination
+        ' file path at index 1.
         Dim arguments As Object() = CType(e.Argument, Object())
         Dim ProcessParameter As String = CStr(arguments(0))
-        Dim fromFileLocation As String = CStr(arguments(1))
+        Dim toFileLocation As String = CStr(arguments(1))
         Try
 
             With pdftodocProcess.StartInfo
@@ -126,9 +126,9 @@ Partial Public Class FileConverter
             pdftodocProcess.WaitForExit()
             If BackgroundWorkerforpdftodoc.CancellationPending Then e.Cancel = True
 
-            ' Derived from the source path, not from the tool's output: "C:\in\a.pdf" gives
-            ' "C:\in\a.doc".
-            tmpDocFile = Path.GetDirectoryName(fromFileLocation) & "\" & Path.GetFileNameWithoutExtension(fromFileLocation) & ".doc"
+            ' Derived from the destination path with its extension made ".doc": "C:\out\a.doc"
+            ' gives "C:\out\a.doc".
+            tmpDocFile = Path.GetDirectoryName(toFileLocation) & "\" & Path.GetFileNameWithoutExtension(toFileLocation) & ".doc"
         Catch ex As Exception
             dlgMsgBox.DlgMsgBox_show(My.Resources.Couldnotconvert & ex.ToString, My.Resources.strError, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
