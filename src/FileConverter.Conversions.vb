@@ -45,7 +45,7 @@ Partial Public Class FileConverter
 
     Public Sub fnFileDocumentConverter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHtml.Click, btnDocx.Click, btnOdt.Click, btnOds.Click, btnXlsx.Click, btnOdp.Click, btnPptx.Click, btnDoc.Click
         Try
-            Dim clickedbutton As New Windows.Forms.Button
+            Dim clickedbutton As Windows.Forms.Button
             clickedbutton = CType(sender, Windows.Forms.Button)
             dehighlightButton(buttonselected)                                                                    'takes care to dehighlight the previous button highlighted
             highlightButton(CType(clickedbutton, GlassButton))                                                   '///passing the param as the same class. No need to typecast
@@ -251,7 +251,7 @@ Partial Public Class FileConverter
                                             btnTiff.Click, btnPcx.Click, btnPsd.Click, btnTga.Click, btnDds.Click, btnHdr.Click, btnJp2.Click, btnPgm.Click, btnPnm.Click, btnSgi.Click, _
                                             btnBw.Click, btnRgb.Click, btnRgba.Click, btnVtf.Click
         Try
-            Dim clickedbutton As New Windows.Forms.Button                                                       'button used for conversion
+            Dim clickedbutton As Windows.Forms.Button                                                       'button used for conversion
             clickedbutton = CType(sender, Windows.Forms.Button)
             dehighlightButton(buttonselected)
             highlightButton(CType(clickedbutton, GlassButton))                                                   '///passing the param as the same class. No need to typecast
@@ -298,7 +298,7 @@ Partial Public Class FileConverter
                                                                                                 btnMp2.Click, btnWav.Click, btnFlac.Click, btnVob.Click, btnRm.Click, btnMkv.Click, btniPad.Click, btniPhone.Click, btnSwf.Click
 
         Try
-            Dim clickedbutton As New Windows.Forms.Button
+            Dim clickedbutton As Windows.Forms.Button
             clickedbutton = CType(sender, Windows.Forms.Button)                                                 'button used for conversion
             dehighlightButton(buttonselected)                                                                    'takes care to dehighlight the previous button highlighted
             highlightButton(CType(clickedbutton, GlassButton))                                                   '///passing the param as the same class. No need to typecast
@@ -329,22 +329,22 @@ Partial Public Class FileConverter
                         closeProgressStatus()
                         Exit Sub
                     End If
-                    setvalues = CStr(frmAVSettings.avconversionParameters)
+                    setvalues = frmAVSettings.avconversionParameters
                     ' The parameter string carries the ffmpeg options in part 0 and the output
                     ' extension in part 1. With no second part, the index throws and the Catch
                     ' re-enables the form.
-                    Dim paramParts As String() = CType(setvalues, String).splitSeperatedByString(",")
-                    fileExttoconvert = CStr(paramParts(1))
-                    setvalues = CStr(paramParts(0))
+                    Dim paramParts As String() = setvalues.splitSeperatedByString(",")
+                    fileExttoconvert = paramParts(1)
+                    setvalues = paramParts(0)
                     ' The extension comes from the settings rather than from the button text,
                     ' because several buttons name a device rather than a file type.
                     strDestinationFilePath = textboxDestinationPath.Text & "." & fileExttoconvert
 
                 Else
                     setvalues = frmAVSettings.getAVConversionParameters(getDefaultConversionSubParameters(clickedbutton.Text.ToLower))
-                    Dim paramParts As String() = CType(setvalues, String).splitSeperatedByString(",")
-                    fileExttoconvert = CStr(paramParts(1))
-                    setvalues = CStr(paramParts(0))
+                    Dim paramParts As String() = setvalues.splitSeperatedByString(",")
+                    fileExttoconvert = paramParts(1)
+                    setvalues = paramParts(0)
                     strDestinationFilePath = textboxDestinationPath.Text & "." & fileExttoconvert
                 End If
                 updateProgressStatus(30, My.Resources.Resources.Starting)
@@ -356,11 +356,11 @@ Partial Public Class FileConverter
                     CropInd = strFromfilepath.LastIndexOf("\")      'get the last occurance of backspace
                     cropEnd = strFromfilepath.LastIndexOf(".")     'get the last occurance of dot
                     strFilename = strFromfilepath.ToString  'convert the filename to a string
-                    Dim x As Integer                        'stores the total length of string
-                    x = strFilename.Length
+                    Dim pathLength As Integer               'stores the total length of string
+                    pathLength = strFilename.Length
                     ' This is the text after the last dot, without the dot, e.g. "C:\v\clip.avi"
                     ' gives "avi". With no dot, cropEnd is -1 and the whole path is kept.
-                    ConvertFrom = strFromfilepath.Substring((cropEnd + 1), x - (cropEnd + 1))
+                    ConvertFrom = strFromfilepath.Substring((cropEnd + 1), pathLength - (cropEnd + 1))
 
                 End If
                 ' The button text is stored as shown, not lowercased, so error rows for

@@ -15,14 +15,14 @@ Partial Public Class FileConverter
         ' Lower-casing makes the match case-insensitive, so ".JPG" and ".Jpg" both reach the
         ' ".jpg" branch. ToString is called on the argument directly, so passing Nothing throws
         ' NullReferenceException before any Case is tried.
-        Dim inFileExtRar As String = inFileType.ToString.ToLower
+        Dim inFileExt As String = inFileType.ToString.ToLower
         ' Each Case compares the whole string, so the leading dot is required: ".png" matches but
         ' "png" or "image.png" do not. This is the form Path.GetExtension returns. Every branch
         ' builds a new array literal, so callers can reorder or resize the result without
         ' affecting later calls. The elements are still the form's own Button fields, so changing
         ' a returned button, for example its Visible or Enabled state, changes that control on the
         ' form.
-        Select Case inFileExtRar
+        Select Case inFileExt
             ' Office documents map one-to-one to their counterpart: .odt to docx, .docx to odt,
             ' .ods to xlsx, .xlsx to ods, .odp to pptx, .pptx to odp. Each result is a one-element
             ' array.

@@ -240,7 +240,7 @@ Partial Public Class FileConverter
                 ' picked, the suggestion is empty.
                 theOutputDialog.FileName = System.IO.Path.GetFileNameWithoutExtension(Me.textboxSourcePath.Text)
 
-                Dim theOutput As New DialogResult()
+                Dim theOutput As DialogResult
                 theOutput = theOutputDialog.ShowDialog()
                 If theOutput = DialogResult.OK Then
                     ' Any extension typed or chosen here is dropped. Picking D:\x\out.docx stores

@@ -22,7 +22,7 @@ Partial Public Class FileConverter
             ' Maximum falls back to 100, which the progress branch below treats as "length
             ' unknown".
             If outData1.Contains("Duration:") Then
-                data = calculateDurationInSeconds(SubStringBetween(NoWhiteSpace(outData1.ToString), "Duration:", ","))
+                data = calculateDurationInSeconds(SubStringBetween(NoWhiteSpace(outData1), "Duration:", ","))
                 If data <> 0 Then
                     progressbarConversionStatus.Maximum = data
                 Else
@@ -30,12 +30,12 @@ Partial Public Class FileConverter
                 End If
 
             End If
-            If outData1.ToString.IndexOf("size=") <> -1 Then
-                Dim size1 As String = SubStringBetween(NoWhiteSpace(outData1.ToString), "size=", "kB")
+            If outData1.IndexOf("size=") <> -1 Then
+                Dim size1 As String = SubStringBetween(NoWhiteSpace(outData1), "size=", "kB")
                 ' A size of 0 means no output has been written yet, so progressvalue stays 0;
                 ' otherwise the time= value, written with a dot, is rounded to a whole number.
                 If size1 <> 0 Then 'Checks if size is not zero to start the conversion process or progress value 
-                    progressvalue = CULng(Decimal.Parse(SubStringBetween(NoWhiteSpace(outData1.ToString), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
+                    progressvalue = CULng(Decimal.Parse(SubStringBetween(NoWhiteSpace(outData1), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
                 End If
                 ' A Maximum of exactly 100 is read as "length unknown", so the bar is held at a
                 ' fixed 50 instead of following time=.
@@ -150,15 +150,15 @@ Partial Public Class FileConverter
             'getting target file directory name
             Dim targetFilePath As String = toFile.Substring(0, pathtoFile_start)
             'getting target file name
-            Dim strFirstWordBetween As String = toFile.Substring(pathtoFile_start + 1, pathtoFile_End - 1 - pathtoFile_start)
+            Dim targetFileName As String = toFile.Substring(pathtoFile_start + 1, pathtoFile_End - 1 - pathtoFile_start)
 
 
-            Dim fileDialog As FileSearch = New FileSearch()
+            Dim searcher As FileSearch = New FileSearch()
             Dim dirinfo As IO.DirectoryInfo = New IO.DirectoryInfo(targetFilePath)
-            Dim accuracySearchFile As String = fileDialog.Search(dirinfo, "*." + targetFileExtension, Nothing, strFirstWordBetween)
+            Dim freeName As String = searcher.Search(dirinfo, "*." + targetFileExtension, Nothing, targetFileName)
             ' The search result is used as the base name, and the original extension is added
             ' back.
-            Dim filenamefullwithextension As String = accuracySearchFile + "." & targetFileExtension
+            Dim filenamefullwithextension As String = freeName + "." & targetFileExtension
             toFile = targetFilePath + "\" + filenamefullwithextension
 
         End If
@@ -422,7 +422,7 @@ Partial Public Class FileConverter
 
         ' Document conversions report no real percentage, so the bar is held at 40 and only the
         ' label text changes.
-        updateProgressStatus(40, processvalue.ToString)
+        updateProgressStatus(40, processvalue)
 
     End Sub
 
@@ -463,11 +463,11 @@ Partial Public Class FileConverter
         ' e.Argument must be an Object array whose first item is the whole pdftohtml command line.
         Dim arguments As Object() = DirectCast(e.Argument, Object())
 
-        Dim strFileToProcess As String = arguments(0)
+        Dim strArguments As String = arguments(0)
         Dim strpdftohtmlPathtoApp As String = arguments(1)
         Try
             With pdftohtmlProcess.StartInfo
-                .Arguments = strFileToProcess
+                .Arguments = strArguments
                 .FileName = pdftohtmlPath
                 .CreateNoWindow = True
                 .UseShellExecute = False
