@@ -22,22 +22,19 @@ Partial Public Class Activation
         ' &H2 -> MF_DISABLED is a disabled, unavailable menu item. 
         ' &H400 -> MF_BYPOSITION means that the position parameter specifies the zero-based relative position of the menu item. 
         '          The nPosition parameter identifies the menu item by its relative position in the menu. 
-        RemoveMenu(mid, pos - 1, &H402L)
+        RemoveMenu(mid, pos - 1, MF_BYPOSITION Or MF_DISABLED)
 
         ' remove "Separator" item (optional). 
         ' &H2 -> MF_DISABLED is a disabled, unavailable menu item. 
         ' &H400 -> MF_BYPOSITION means that the position parameter specifies the zero-based relative position of the menu item. 
         '          The nPosition parameter identifies the menu item by its relative position in the menu. 
-        RemoveMenu(mid, pos - 2, &H402L)
+        RemoveMenu(mid, pos - 2, MF_BYPOSITION Or MF_DISABLED)
 
         ' force the form to repaint. 
         suc = DrawMenuBar(hwnd)
 
     End Sub ' DisableCloseButton 
 
-#Region " Class variables "
-
-#End Region
     ''' <summary>
     ''' The key check of SecurityManager, for this machine's serials.
     ''' </summary>

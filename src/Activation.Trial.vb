@@ -1,7 +1,7 @@
 Partial Public Class Activation
     Inherits System.Windows.Forms.Form
 
-    Private Sub ExitSetupButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuit.Click
+    Private Sub QuitButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuit.Click
         dlgMsgBox.DlgMsgBox_show(My.Resources.AreyousureyouwantQuitApplication, My.Resources.Quit, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, 1)
         ' The application ends only when the dialog returns OK.
         If dlgMsgBox.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -176,7 +176,7 @@ Partial Public Class Activation
         Return strAuthCode
     End Function
 
-    Private Sub ConverterForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub ActivationForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         dlgMsgBox.DlgMsgBox_show(My.Resources.AreyousureyouwantQuitApplication, My.Resources.Quit, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, 1)
         ' Any result other than OK cancels the close and keeps this window open.
         If dlgMsgBox.DialogResult <> Windows.Forms.DialogResult.OK Then

@@ -73,7 +73,7 @@ Public Class Converter
         DirectCast(sender, GlassButton).Font = New Font(DirectCast(sender, GlassButton).Font, FontStyle.Underline)
     End Sub
 
-    Private Sub LabelMouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAboutus.MouseLeave, btnFile.MouseLeave, btnFeedback.MouseLeave, btnFolder.MouseLeave, btnHelp.MouseLeave, btnBuynow.MouseLeave, btnQuit.MouseLeave, btnUserSettings.MouseLeave
+    Private Sub ButtonMouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAboutus.MouseLeave, btnFile.MouseLeave, btnFeedback.MouseLeave, btnFolder.MouseLeave, btnHelp.MouseLeave, btnBuynow.MouseLeave, btnQuit.MouseLeave, btnUserSettings.MouseLeave
         ' White text is kept. Every other colour, including the dark blue set on hover, goes back
         ' to black.
         If DirectCast(sender, GlassButton).ForeColor = Color.White Then

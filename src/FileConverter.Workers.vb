@@ -4,9 +4,6 @@ Imports CodeVendor.Controls
 Partial Public Class FileConverter
     Inherits System.Windows.Forms.Form
 
-#Region " Variables "
-#End Region
-
 #Region " Background Worker Functions "
     'Backgroud worker process and thread function for FFMPEG
     Private Sub BackgroundWorkerFFmpeg_ProgressChanged( _

@@ -16,9 +16,8 @@ Partial Public Class FolderConverter
     ''' </summary>
     Public Function getOptionButtonsAvailable(ByVal inFileType As Object) As Object
         ' Each document array holds only the counterpart format. ".docx" offers ODT, ".odt" offers
-        ' DOCX, and the same swap holds for ODS/XLSX and ODP/PPTX. The array names do not always
-        ' match the extension that returns them: ".docx" returns docButtons.
-        Dim docButtons() As Button = New Button() {btnOdt}
+        ' DOCX, and the same swap holds for ODS/XLSX and ODP/PPTX.
+        Dim docxButtons() As Button = New Button() {btnOdt}
         Dim odtButtons() As Button = New Button() {btnDocx}
         Dim odsButtons() As Button = New Button() {btnXlsx}
         Dim xlsxButtons() As Button = New Button() {btnOds}
@@ -102,7 +101,7 @@ Partial Public Class FolderConverter
             Case ".odt"
                 Return odtButtons
             Case ".docx"
-                Return docButtons
+                Return docxButtons
             Case ".ods"
                 Return odsButtons
             Case ".odp"

@@ -6,10 +6,6 @@ Imports System.ComponentModel
 Partial Public Class FolderConverter
     Inherits System.Windows.Forms.Form
 
-#Region "Declaration"
-
-#End Region
-
 #Region "Open converted folder"
     Private Sub checkAndOpenConvertedFolder()
 

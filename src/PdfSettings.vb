@@ -83,7 +83,7 @@ Public Class PdfSettings
         End If
     End Sub
 
-    Private Sub comboboxAfterConversion_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboboxforpages.SelectedIndexChanged
+    Private Sub comboboxforpages_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboboxforpages.SelectedIndexChanged
         ' Index 1 enables the page range and index 0 disables it. The list has only these two
         ' items.
         If comboboxforpages.SelectedIndex = 1 Then
