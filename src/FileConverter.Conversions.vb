@@ -480,8 +480,7 @@ Partial Public Class FileConverter
         Try
             ' ffmpeg_process is used as it stands. If it is Nothing here, the Catch reports the
             ' failure and no process starts.
-            Dim start As System.Diagnostics.ProcessStartInfo = ffmpeg_process.StartInfo () ' get the command
-            With start
+            With ffmpeg_process.StartInfo
                 .Arguments = parameters
                 .FileName = workerFFMpegfileName
                 .UseShellExecute = False
@@ -489,23 +488,23 @@ Partial Public Class FileConverter
                 .CreateNoWindow = True
                 .RedirectStandardError = True
             End With
-            ffmpeg_process.Start () ' start the process
+            ffmpeg_process.Start() ' start the process
             ' The priority chosen on the settings page: 0 BelowNormal, 1 Normal, 2 AboveNormal, 3 High.
             ' Linux lets only root raise a priority: when the system refuses it, ffmpeg runs on at the one it has.
             Try
                 ffmpeg_process.PriorityClass = Choose(My.Settings.Threads + 1, ProcessPriorityClass.BelowNormal, ProcessPriorityClass.Normal, ProcessPriorityClass.AboveNormal, ProcessPriorityClass.High)
             Catch ex As System.ComponentModel.Win32Exception
             End Try
-            Dim file2 As StreamReader = ffmpeg_process.StandardError
+            Dim errorReader As StreamReader = ffmpeg_process.StandardError
             Dim line As String
 
             ' One line of ffmpeg's standard error is read and reported every 500 ms, with a
             ' percentage of 0 and the text as user state. The loop ends as soon as the process
             ' exits.
             While Not ffmpeg_process.HasExited
-                line = file2.ReadLine ()
-                BackGroundWorkerFFmpeg.ReportProgress (0, line)
-                Thread.Sleep (500)
+                line = errorReader.ReadLine()
+                BackGroundWorkerFFmpeg.ReportProgress(0, line)
+                Thread.Sleep(500)
             End While
             ' Cancel asks the worker to stop before it kills ffmpeg, so the run ends as cancelled.
             If BackGroundWorkerFFmpeg.CancellationPending Then e.Cancel = True

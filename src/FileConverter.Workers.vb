@@ -12,14 +12,14 @@ Partial Public Class FileConverter
         Try
             ' UserState holds the text the worker reported; only lines containing "Duration:" or
             ' "size=" change anything here.
-            Dim outData1 As String = e.UserState.ToString
+            Dim outData As String = e.UserState.ToString
             Dim data As String
             Dim progressvalue As Integer
             ' A "Duration:" line sets the bar's Maximum to the parsed value; if it parses to zero,
             ' Maximum falls back to 100, which the progress branch below treats as "length
             ' unknown".
-            If outData1.Contains("Duration:") Then
-                data = calculateDurationInSeconds(SubStringBetween(NoWhiteSpace(outData1), "Duration:", ","))
+            If outData.Contains("Duration:") Then
+                data = calculateDurationInSeconds(SubStringBetween(NoWhiteSpace(outData), "Duration:", ","))
                 If data <> 0 Then
                     progressbarConversionStatus.Maximum = data
                 Else
@@ -27,12 +27,12 @@ Partial Public Class FileConverter
                 End If
 
             End If
-            If outData1.IndexOf("size=") <> -1 Then
-                Dim size1 As String = SubStringBetween(NoWhiteSpace(outData1), "size=", "kB")
+            If outData.IndexOf("size=") <> -1 Then
+                Dim size As String = SubStringBetween(NoWhiteSpace(outData), "size=", "kB")
                 ' A size of 0 means no output has been written yet, so progressvalue stays 0;
                 ' otherwise the time= value, written with a dot, is rounded to a whole number.
-                If size1 <> 0 Then 'Checks if size is not zero to start the conversion process or progress value 
-                    progressvalue = CULng(Decimal.Parse(SubStringBetween(NoWhiteSpace(outData1), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
+                If size <> 0 Then 'Checks if size is not zero to start the conversion process or progress value 
+                    progressvalue = CULng(Decimal.Parse(SubStringBetween(NoWhiteSpace(outData), "time=", "bitrate"), Globalization.CultureInfo.InvariantCulture))
                 End If
                 ' A Maximum of exactly 100 is read as "length unknown", so the bar is held at a
                 ' fixed 50 instead of following time=.

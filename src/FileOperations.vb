@@ -214,11 +214,11 @@ Module FileOperations
         ' Includes both explicit and inherited rules, with identities given as account names.
         Dim dirrules As AuthorizationRuleCollection = dirsecurity.GetAccessRules(True, True, System.Type.GetType("System.Security.Principal.NTAccount"))
         For Each accrule As FileSystemAccessRule In dirrules
-            Dim fileSystemRights1 As FileSystemRights = accrule.FileSystemRights
+            Dim rights As FileSystemRights = accrule.FileSystemRights
 
             ' The first rule whose rights contain the ReadData bits returns True; no rules at all
             ' gives False.
-            If (fileSystemRights1 And FileSystemRights.ReadData) = FileSystemRights.ReadData Then
+            If (rights And FileSystemRights.ReadData) = FileSystemRights.ReadData Then
                 Return True
             End If
         Next

@@ -185,7 +185,7 @@ Module StringExtensions
             Dim intDuration As Integer = (CULng(Fix(CDec(strHours))) * 3600) + (CULng(Fix(CDec(strMinutes))) * 60) + CULng(Fix(Decimal.Parse(strSeconds, Globalization.CultureInfo.InvariantCulture)))
 
             Return intDuration
-        Catch ex2 As Exception
+        Catch ex As Exception
             Return 0
         End Try
 
@@ -195,8 +195,8 @@ Module StringExtensions
     ''' 90000 gives "1:0:0". Input that is not numeric throws to the caller.
     ''' </summary>
     Public Function convertsecondstoTime(ByVal strTimeinSeconds As String)
-        Dim ts2 As New TimeSpan(0, 0, CInt(strTimeinSeconds))
-        Dim strTime = ts2.Hours.ToString() + ":" + ts2.Minutes.ToString() + ":" + ts2.Seconds.ToString()
+        Dim ts As New TimeSpan(0, 0, CInt(strTimeinSeconds))
+        Dim strTime = ts.Hours.ToString() + ":" + ts.Minutes.ToString() + ":" + ts.Seconds.ToString()
         Return strTime
     End Function
 End Module
