@@ -337,7 +337,6 @@ Module Errortrackingsystem
         Dim fail As Integer
         Dim passed As Integer
         Dim handledError As String
-        Dim ampt As Integer
         Dim contenttopost As String
         Dim query As String
         Try

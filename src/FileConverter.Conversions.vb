@@ -348,7 +348,6 @@ Partial Public Class FileConverter
                     strDestinationFilePath = textboxDestinationPath.Text & "." & fileExttoconvert
                 End If
                 updateProgressStatus(30, My.Resources.Resources.Starting)
-                Dim File As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(strFromfilepath)
                 If System.IO.File.Exists(strFromfilepath) Then 'can pass to a function
                     Dim strFilename As String
                     Dim CropInd As Integer                            'crop start indicator

@@ -24,7 +24,6 @@ Partial Public Class FolderConverter
                 ' The button text, lowercased, is used directly as the target extension, so it
                 ' must match the extension.
                 Dim tofiletype As String = clickedbutton.Text.ToLower
-                Dim conversionExtension As String = "*." + tofiletype
                 ' The combo text is appended to "*" to form the search pattern, so it must include
                 ' the leading dot, as in "*.pdf".
                 Dim fromfiletype As String = "*" + comboboxFromFileType.Text
