@@ -88,8 +88,7 @@ Partial Public Class FileConverter
             ' The target extension is appended to the chosen base name, e.g. "C:\out\report" and
             ' "docx" give "C:\out\report.docx".
             Dim strDestinationFilePath As String = textboxDestinationPath.Text & "." & totype  'get the output path in textboxDestinationPath and add the file extension to get the output filename and path
-            Dim strFromFilepath As String = strSourcefilepath
-            If chkFromFileEntered(strFromFilepath, strDestinationFilePath) Then           'function call which prompt for setting the output start conversion process
+            If chkFromFileEntered(strSourcefilepath, strDestinationFilePath) Then          'function call which prompt for setting the output start conversion process
                 ' Only PDF targets other than HTML have settings to ask for.
                 If strFromfileext = ".pdf" And totype <> "html" Then
                     If My.Settings.askPdfConversion = True Then 'if ask for PDF conversion settings settings is on

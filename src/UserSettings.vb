@@ -289,7 +289,7 @@ Public Class UserSettings
     ''' One handler serves all ten inputs, so any edit enables Apply, including the values set while
     ''' the form loads.
     ''' </summary>
-    Private Sub comboboxAfterConversion_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboboxThreads.SelectedIndexChanged, comboboxSkins.SelectedIndexChanged, comboboxLanguage.SelectedIndexChanged, comboboxAfterConversion.SelectedIndexChanged, checkboxRecurseSubDirectories.CheckedChanged, checkboxOpenfolderafterconversion.CheckedChanged, checkboxOpenfileconversion.CheckedChanged, checkboxOpenbrowser.CheckedChanged, checkboxAskAVSettings.CheckedChanged, CheckBoxpdf.CheckedChanged
+    Private Sub settingChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboboxThreads.SelectedIndexChanged, comboboxSkins.SelectedIndexChanged, comboboxLanguage.SelectedIndexChanged, comboboxAfterConversion.SelectedIndexChanged, checkboxRecurseSubDirectories.CheckedChanged, checkboxOpenfolderafterconversion.CheckedChanged, checkboxOpenfileconversion.CheckedChanged, checkboxOpenbrowser.CheckedChanged, checkboxAskAVSettings.CheckedChanged, CheckBoxpdf.CheckedChanged
         btnApply.Enabled = True
 
         If My.Settings.Theme = My.Resources.BlueWheels Then
